@@ -10,14 +10,14 @@ Public Class Form1
         On Error Resume Next
         ' Dir returns an empty string when the work file is missing; the program ends without
         ' doing anything.
-        If Dir(Application.StartupPath & "\Temp") = "" Then
+        If Dir(Application.StartupPath & "/Temp") = "" Then
             End
         End If
         Dim HtmlStr1 As String
         Dim HtmlStr2 As String
-        HtmlStr1 = ReadTxt(Application.StartupPath & "\Temp", "GB2312")
+        HtmlStr1 = ReadTxt(Application.StartupPath & "/Temp", "GB2312")
         HtmlStr2 = GetCode(HtmlStr1)
-        SaveTxt(Application.StartupPath & "\Temp", HtmlStr2, "GB2312")
+        SaveTxt(Application.StartupPath & "/Temp", HtmlStr2, "GB2312")
         Me.Close()
     End Sub
 

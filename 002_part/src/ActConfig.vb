@@ -45,7 +45,7 @@ Public Class ActConfig
 
 
             ' The rule name is the folder key. Save builds the same path from the trimmed name.
-            Temp = New Clsxml(Application.StartupPath & "\ActConfig\" & TempID & "\采集规则.xml")
+            Temp = New Clsxml(Application.StartupPath & "/ActConfig/" & TempID & "/采集规则.xml")
             ' Flags are stored as the strings "True"/"False". Any other value, including an empty
             ' one, leaves the box unchecked.
             If Temp.GetNodeXml("搜索规则", "搜索预加载") = "True" Then 搜索预加载.Checked = True
@@ -125,13 +125,14 @@ Public Class ActConfig
         Else
             ' This existence check picks Update or Insert. CInt rounds a decimal priority to even:
             ' "2.5" gives 2, "3.5" gives 4. A value outside the Integer range throws here.
-            If MyDs.Isrepeated("Select * From ActConfig Where Name='" & Replace(Trim(规则名称.Text), "'", "''") & "'") Then
+            If MyDs.Isrepeated("Select * From ActList Where Name='" & Replace(Trim(规则名称.Text), "'", "''") & "'") Then
                 MyDs.Written("Update ActList Set Name='" & Replace(Trim(规则名称.Text), "'", "''") & "' ,Yx=" & CInt(优先级.Text) & " where Name='" & Replace(Trim(规则名称.Text), "'", "''") & "'")
             Else
                 MyDs.Written("Insert Into ActList(Name,Yx) Values('" & Replace(Trim(规则名称.Text), "'", "''") & "'," & CInt(优先级.Text) & ")")
             End If
             ' The name is trimmed here and in the SQL, so " abc " is saved under "abc".
-            Dim Temp = New Clsxml(Application.StartupPath & "\ActConfig\" & Trim(规则名称.Text) & "\采集规则.xml")
+            Cfil.AddFolder(Application.StartupPath & "/ActConfig/" & Trim(规则名称.Text))
+            Dim Temp = New Clsxml(Application.StartupPath & "/ActConfig/" & Trim(规则名称.Text) & "/采集规则.xml")
             If 搜索预加载.Checked Then
                 Temp.AddAppNode("搜索规则", "搜索预加载", "True")
             Else
@@ -220,9 +221,9 @@ Public Class ActConfig
             Temp.AddAppNode("目录规则", "卷名开始", 卷名开始.Text)
             Temp.AddAppNode("目录规则", "卷名结束", 卷名结束.Text)
             If 包含分卷标签.Checked Then
-                Temp.AddAppNode("书页规则", "包含分卷标签", "True")
+                Temp.AddAppNode("目录规则", "包含分卷标签", "True")
             Else
-                Temp.AddAppNode("书页规则", "包含分卷标签", "False")
+                Temp.AddAppNode("目录规则", "包含分卷标签", "False")
             End If
             Temp.AddAppNode("目录规则", "章节分割", 章节分割.Text)
             ' The XML keys 章节名称/章节地址 are filled from the 章名/章链 boxes. Load reads these same keys
@@ -230,16 +231,16 @@ Public Class ActConfig
             Temp.AddAppNode("目录规则", "章节名称开始", 章名开始.Text)
             Temp.AddAppNode("目录规则", "章节名称结束", 章名结束.Text)
             If 包含章名标签.Checked Then
-                Temp.AddAppNode("书页规则", "包含章名标签", "True")
+                Temp.AddAppNode("目录规则", "包含章名标签", "True")
             Else
-                Temp.AddAppNode("书页规则", "包含章名标签", "False")
+                Temp.AddAppNode("目录规则", "包含章名标签", "False")
             End If
             Temp.AddAppNode("目录规则", "章节地址开始", 章链开始.Text)
             Temp.AddAppNode("目录规则", "章节地址结束", 章链结束.Text)
             If 包含章链标签.Checked Then
-                Temp.AddAppNode("书页规则", "包含章链标签", "True")
+                Temp.AddAppNode("目录规则", "包含章链标签", "True")
             Else
-                Temp.AddAppNode("书页规则", "包含章链标签", "False")
+                Temp.AddAppNode("目录规则", "包含章链标签", "False")
             End If
 
             If 章节预加载.Checked Then
@@ -319,7 +320,7 @@ Public Class ActConfig
     End Sub
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 章节链接过滤.Click
-        ETemp = "章节链接过滤"
+        ETemp = "章节地址过滤"
         FilterList.ShowDialog()
     End Sub
 

@@ -40,7 +40,7 @@ Public Class ActList
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim TempID As String = Me.DataGridView1.CurrentRow.Cells("规则名称").Value
         If MessageBox.Show("记录删除后，将不能恢复！" & vbCrLf & "是否确认删除：" & TempID, "警告", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
-            SysFunction.Cfil.DelFile(Application.StartupPath & "\ActConfig\" & TempID & "\采集规则.xml")
+            SysFunction.Cfil.DelFile(Application.StartupPath & "/ActConfig/" & TempID & "/采集规则.xml")
             ' Single quotes are doubled so a name containing ' stays inside the SQL string
             ' literal.
             SysFunction.MyDs.Written("Delete From ActList Where Name='" & Replace(TempID, "'", "''") & "'")
@@ -67,8 +67,8 @@ Public Class ActList
         Me.FolderBrowserDialog1.Description = "将采集规则：《" & Me.DataGridView1.CurrentRow.Cells("规则名称").Value & "导出到："
         Dim InputDir As DialogResult = Me.FolderBrowserDialog1.ShowDialog()
         If InputDir = Windows.Forms.DialogResult.OK Then
-            My.Computer.FileSystem.CopyDirectory("ActConfig\" & Me.DataGridView1.CurrentRow.Cells("规则名称").Value, _
-                                                 Me.FolderBrowserDialog1.SelectedPath & "\" & Me.DataGridView1.CurrentRow.Cells("规则名称").Value, True)
+            My.Computer.FileSystem.CopyDirectory("ActConfig/" & Me.DataGridView1.CurrentRow.Cells("规则名称").Value, _
+                                                 Me.FolderBrowserDialog1.SelectedPath & "/" & Me.DataGridView1.CurrentRow.Cells("规则名称").Value, True)
         End If
         MsgBox("规则导出完毕")
     End Sub
@@ -77,16 +77,16 @@ Public Class ActList
         Me.FolderBrowserDialog1.Description = "请选定要导入的规则文件夹："
         Dim InputDir As DialogResult = Me.FolderBrowserDialog1.ShowDialog()
         Dim Tpath As String = Me.FolderBrowserDialog1.SelectedPath
-        ' Takes the text after the last backslash as the rule name, e.g. "D:\r\abc": length 8,
-        ' last "\" at 5, Right(…, 3) gives "abc".
-        Dim TFileName As String = Microsoft.VisualBasic.Right(Tpath, Microsoft.VisualBasic.Len(Tpath) - Microsoft.VisualBasic.InStrRev(Tpath, "\"))
+        ' Takes the text after the last slash as the rule name, e.g. "/r/abc": length 6,
+        ' last "/" at 3, Right(…, 3) gives "abc".
+        Dim TFileName As String = Microsoft.VisualBasic.Right(Tpath, Microsoft.VisualBasic.Len(Tpath) - Microsoft.VisualBasic.InStrRev(Tpath, "/"))
         If MessageBox.Show("如果系统中已有相同名称的规则，旧规则将会被覆盖，是否继续导入规则：" & TFileName & " ！", "警告", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
             If InputDir = Windows.Forms.DialogResult.OK Then
                 ' Overwrite is True, so same-named files in the existing rule folder are replaced.
-                My.Computer.FileSystem.CopyDirectory(Tpath, "ActConfig\" & TFileName, True)
+                My.Computer.FileSystem.CopyDirectory(Tpath, "ActConfig/" & TFileName, True)
                 ' The ActList row is inserted only when Isrepeated returns False, so re-importing
                 ' an existing name only overwrites its files.
-                If SysFunction.MyDs.Isrepeated("Select * From ActConfig Where Name='" & Replace(Trim(TFileName), "'", "''") & "'") = False Then
+                If SysFunction.MyDs.Isrepeated("Select * From ActList Where Name='" & Replace(Trim(TFileName), "'", "''") & "'") = False Then
                     ' Imported rules always get priority 2.
                     SysFunction.MyDs.Written("Insert Into ActList(Name,Yx) Values('" & Replace(Trim(TFileName), "'", "''") & "',2)")
                 End If

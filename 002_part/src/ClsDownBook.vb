@@ -1,6 +1,6 @@
 ''' <summary>
-''' Downloads queued books one at a time. The queue is the "down" node of Temp\TempDownBook.xml, and
-''' each child element's name is the folder of one book under Book\.
+''' Downloads queued books one at a time. The queue is the "down" node of Temp/TempDownBook.xml, and
+''' each child element's name is the folder of one book under Book/.
 ''' </summary>
 Public Class ClsDownBook
     Dim DownDs As New ClsAccess
@@ -9,15 +9,15 @@ Public Class ClsDownBook
     Dim Path As String
     Public Event ReturnMsg(ByVal nReturn As String)
     ''' <summary>
-    ''' Processing stops when Down_IsOff equals IsStop, the queue file is missing, or the "down"
-    ''' node has no children left.
+    ''' Processing runs while Down_IsOff equals IsStop, and stops when the queue file is missing or
+    ''' the "down" node has no children left.
     ''' </summary>
     Public Sub Start(ByVal IsStop As String)
-        If SysFunction.Down_IsOff <> IsStop.ToString Then
+        If SysFunction.Down_IsOff = IsStop.ToString Then
 
         
         Try
-            If FileSystem.Dir("Temp\TempDownBook.xml") = "" Then
+            If FileSystem.Dir("Temp/TempDownBook.xml") = "" Then
                 Exit Sub
             End If
             Dim Tempconfig As New Xml.XmlDocument
@@ -25,7 +25,7 @@ Public Class ClsDownBook
             ' instance cannot claim the same book. A book that fails later is not put back in the
             ' queue.
             SyncLock Me
-                Tempconfig.Load("Temp\TempDownBook.xml")
+                Tempconfig.Load("Temp/TempDownBook.xml")
                 Dim rootNode As Xml.XmlNode = Tempconfig.SelectSingleNode("Root")
                 Dim downNode As Xml.XmlNode = rootNode.SelectSingleNode("down")
                 Dim tempNode As Xml.XmlNode = downNode.FirstChild
@@ -34,7 +34,7 @@ Public Class ClsDownBook
                 Else
                     Path = tempNode.Name
                     downNode.RemoveChild(tempNode)
-                    Tempconfig.Save("Temp\TempDownBook.xml")
+                    Tempconfig.Save("Temp/TempDownBook.xml")
                 End If
             End SyncLock
             ' Each book adds one level of recursion, so the call depth grows with the number of
@@ -52,12 +52,12 @@ Public Class ClsDownBook
     ''' Books whose folder has no Config.xml are skipped without any message.
     ''' </summary>
     Private Sub DownBookOne()
-        If FileSystem.Dir("Book\" & Path & "\Config.xml") = "" Then
+        If FileSystem.Dir("Book/" & Path & "/Config.xml") = "" Then
         Else
 
-            Dim XmlBook As New Clsxml("Book\" & Path & "\Config.xml")
+            Dim XmlBook As New Clsxml("Book/" & Path & "/Config.xml")
             Dim ActName As String = XmlBook.GetNodeXml("书籍信息", "采集规则")
-            Dim XmlAct As New Clsxml("ActConfig\" & ActName & "\采集规则.xml")
+            Dim XmlAct As New Clsxml("ActConfig/" & ActName & "/采集规则.xml")
             Dim BookName As String = XmlBook.GetNodeXml("书籍信息", "书籍名称")
             Dim BookUrl As String = XmlBook.GetNodeXml("书籍信息", "书籍地址")
             ' "Errr" is the failure value shared by the helper calls and the methods below. Any
@@ -67,7 +67,7 @@ Public Class ClsDownBook
             If BookListUrl = "Errr" Then
                 Exit Sub
             End If
-            DownDs.Open("Book\" & Path & "\Book.mdb")
+            DownDs.Open("Book/" & Path & "/Book.mdb")
             Dim DownVol As Boolean = DownBookVol(BookName, BookListUrl, ActName, XmlAct)
             If DownVol = False Then Exit Sub
             ' In the Booklist table, 99 means pending and 11 means done. A chapter still counts as
@@ -113,32 +113,32 @@ Public Class ClsDownBook
                 RaiseEvent ReturnMsg("源码截取出错")
                 Return "Errr"
             End If
-            Dim BookName1 As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍名称开始"), XmlAct.GetNodeXml("书页规则", "书籍名称结束"), XmlAct.GetNodeXml("书页规则", "包含书名标签")), "ActConfig\" & ActName & "\书籍名称过滤.xml"))
+            Dim BookName1 As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍名称开始"), XmlAct.GetNodeXml("书页规则", "书籍名称结束"), XmlAct.GetNodeXml("书页规则", "包含书名标签")), "ActConfig/" & ActName & "/书籍名称过滤.xml"))
             If BookName1 = "Errr" Or BookName1 = "" Then
                 RaiseEvent ReturnMsg("书籍名称：获取出错")
             Else
                 RaiseEvent ReturnMsg("书籍名称：" & BookName1)
             End If
-            Dim Author As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍作者开始"), XmlAct.GetNodeXml("书页规则", "书籍作者结束"), XmlAct.GetNodeXml("书页规则", "包含作者标签")), "ActConfig\" & ActName & "\书籍作者过滤.xml"))
+            Dim Author As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍作者开始"), XmlAct.GetNodeXml("书页规则", "书籍作者结束"), XmlAct.GetNodeXml("书页规则", "包含作者标签")), "ActConfig/" & ActName & "/书籍作者过滤.xml"))
             If Author = "Errr" Or Author = "" Then
                 RaiseEvent ReturnMsg("书籍作者：获取出错")
             Else
                 RaiseEvent ReturnMsg("书籍作者：" & Author)
             End If
-            Dim FrontC As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍封面开始"), XmlAct.GetNodeXml("书页规则", "书籍封面结束"), XmlAct.GetNodeXml("书页规则", "包含封面标签")), "ActConfig\" & ActName & "\书籍封面过滤.xml"))
+            Dim FrontC As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍封面开始"), XmlAct.GetNodeXml("书页规则", "书籍封面结束"), XmlAct.GetNodeXml("书页规则", "包含封面标签")), "ActConfig/" & ActName & "/书籍封面过滤.xml"))
             If FrontC = "Errr" Or FrontC = "" Then
                 RaiseEvent ReturnMsg("书籍封面：获取出错")
             Else
                 ' If the cover download fails, the shared skin image is used. The stored cover
-                ' path begins with a backslash.
-                If SysFunction.Cfil.DownWebFile(FrontC, "Book\" & Path & "\Frontc.jpg") = True Then
-                    FrontC = "\Book\" & Path & "\Frontc.jpg"
+                ' path begins with a slash.
+                If SysFunction.Cfil.DownWebFile(FrontC, "Book/" & Path & "/Frontc.jpg") = True Then
+                    FrontC = "/Book/" & Path & "/Frontc.jpg"
                 Else
-                    FrontC = "\Skin\Frontc.jpg"
+                    FrontC = "/Skin/Frontc.jpg"
                 End If
                 RaiseEvent ReturnMsg("书籍封面：" & FrontC)
             End If
-            Dim Zt As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍状态开始"), XmlAct.GetNodeXml("书页规则", "书籍状态结束"), XmlAct.GetNodeXml("书页规则", "包含状态标签")), "ActConfig\" & ActName & "\书籍状态过滤.xml"))
+            Dim Zt As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍状态开始"), XmlAct.GetNodeXml("书页规则", "书籍状态结束"), XmlAct.GetNodeXml("书页规则", "包含状态标签")), "ActConfig/" & ActName & "/书籍状态过滤.xml"))
             If Zt = "Errr" Or Zt = "" Then
                 RaiseEvent ReturnMsg("书籍状态：获取出错")
             Else
@@ -146,7 +146,7 @@ Public Class ClsDownBook
             End If
             Dim BookListUrl As String
             If XmlAct.GetNodeXml("书页规则", "目录在同一页") = "False" Then
-                BookListUrl = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍目录开始"), XmlAct.GetNodeXml("书页规则", "书籍目录结束"), "False"), "ActConfig\" & ActName & "\书籍目录过滤.xml"))
+                BookListUrl = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍目录开始"), XmlAct.GetNodeXml("书页规则", "书籍目录结束"), "False"), "ActConfig/" & ActName & "/书籍目录过滤.xml"))
             Else
                 BookListUrl = Url
             End If
@@ -159,7 +159,7 @@ Public Class ClsDownBook
                 If Not BookListUrl.ToLower.StartsWith("http://") And Not BookListUrl.ToLower.StartsWith("https://") Then BookListUrl = XmlAct.GetNodeXml("目录规则", "目录绝对地址") & BookListUrl
                 RaiseEvent ReturnMsg("书籍列表地址：" & BookListUrl)
             End If
-            Dim Intro As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍简介开始"), XmlAct.GetNodeXml("书页规则", "书籍简介结束"), XmlAct.GetNodeXml("书页规则", "包含简介标签")), "ActConfig\" & ActName & "\书籍简介过滤.xml"))
+            Dim Intro As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("书页规则", "书籍简介开始"), XmlAct.GetNodeXml("书页规则", "书籍简介结束"), XmlAct.GetNodeXml("书页规则", "包含简介标签")), "ActConfig/" & ActName & "/书籍简介过滤.xml"))
             If Intro = "Errr" Or Intro = "" Then
                 RaiseEvent ReturnMsg("书籍简介：获取出错")
             Else
@@ -203,7 +203,7 @@ Public Class ClsDownBook
                 ' ignored.
                 Dim Vollist() As String = Split(TempCode, XmlAct.GetNodeXml("目录规则", "分卷分割"))
                 For i As Integer = 1 To UBound(Vollist)
-                    Dim VolName As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Vollist(i), XmlAct.GetNodeXml("目录规则", "卷名开始"), XmlAct.GetNodeXml("目录规则", "卷名结束"), XmlAct.GetNodeXml("目录规则", "包含分卷标签")), "ActConfig\" & ActName & "\分卷名称过滤.xml"))
+                    Dim VolName As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Vollist(i), XmlAct.GetNodeXml("目录规则", "卷名开始"), XmlAct.GetNodeXml("目录规则", "卷名结束"), XmlAct.GetNodeXml("目录规则", "包含分卷标签")), "ActConfig/" & ActName & "/分卷名称过滤.xml"))
                     ' The book title is removed from volume names. Names that come out empty are
                     ' skipped without advancing VolSort.
                     If InStr(VolName, BookName) <> 0 Then
@@ -248,7 +248,7 @@ Public Class ClsDownBook
         Dim Booklist() As String = Split(TempCode, XmlAct.GetNodeXml("目录规则", "章节分割"))
         For i As Integer = 1 To UBound(Booklist)
 
-            Dim BodyName As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Booklist(i), XmlAct.GetNodeXml("目录规则", "章节名称开始"), XmlAct.GetNodeXml("目录规则", "章节名称结束"), XmlAct.GetNodeXml("目录规则", "包含章名标签")), "ActConfig\" & ActName & "\章节名称过滤.xml"))
+            Dim BodyName As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Booklist(i), XmlAct.GetNodeXml("目录规则", "章节名称开始"), XmlAct.GetNodeXml("目录规则", "章节名称结束"), XmlAct.GetNodeXml("目录规则", "包含章名标签")), "ActConfig/" & ActName & "/章节名称过滤.xml"))
             ' The volume name and book name are stripped from chapter titles. This is done before
             ' the duplicate check, so the stored title depends on it.
             If InStr(BodyName, VolName) <> 0 Then
@@ -263,7 +263,7 @@ Public Class ClsDownBook
                 RaiseEvent ReturnMsg("获取章节名称失败！！")
             Else
 
-                Dim BodyUrl As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Booklist(i), XmlAct.GetNodeXml("目录规则", "章节地址开始"), XmlAct.GetNodeXml("目录规则", "章节地址结束"), XmlAct.GetNodeXml("目录规则", "包含章链标签")), "ActConfig\" & ActName & "\章节地址过滤.xml"))
+                Dim BodyUrl As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Booklist(i), XmlAct.GetNodeXml("目录规则", "章节地址开始"), XmlAct.GetNodeXml("目录规则", "章节地址结束"), XmlAct.GetNodeXml("目录规则", "包含章链标签")), "ActConfig/" & ActName & "/章节地址过滤.xml"))
                 If InStr(BodyUrl, "/") <> 0 Then
                     If Not BodyUrl.ToLower.StartsWith("http://") And Not BodyUrl.ToLower.StartsWith("https://") Then BodyUrl = XmlAct.GetNodeXml("正文规则", "正文绝对地址") & BodyUrl
                 Else
@@ -303,7 +303,7 @@ Public Class ClsDownBook
             RaiseEvent ReturnMsg("网站连接超时")
             Exit Sub
         End If
-        Dim BodyContent As String = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("正文规则", "章节内容开始"), XmlAct.GetNodeXml("正文规则", "章节内容结束"), "False"), "ActConfig\" & ActName & "\章节内容过滤.xml")
+        Dim BodyContent As String = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(TempCode, XmlAct.GetNodeXml("正文规则", "章节内容开始"), XmlAct.GetNodeXml("正文规则", "章节内容结束"), "False"), "ActConfig/" & ActName & "/章节内容过滤.xml")
         If BodyContent = "Errr" Or BodyContent = "" Then
             RaiseEvent ReturnMsg("源码截取出错")
             Exit Sub
@@ -332,7 +332,7 @@ Public Class ClsDownBook
             End Try
             ' The filter is applied again after the TXT and image steps, so inserted text is also
             ' filtered.
-            Dim BodyContent1 As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(BodyContent, "ActConfig\" & ActName & "\章节内容过滤.xml"))
+            Dim BodyContent1 As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(BodyContent, "ActConfig/" & ActName & "/章节内容过滤.xml"))
             ' IsDown is set to 11 even if the TXT or image step failed. Only IsTxt and IsImg
             ' record those failures.
             DownDs.Written("Update BookList Set IsDown=11,IsImg=" & IsImg & ",IsTxt=" & IsTxt & ",Content='" & SqlText(BodyContent1) & "' Where ID=" & BodyID)
@@ -359,14 +359,14 @@ Public Class ClsDownBook
             ' The matches walk the original input, so replacing text in TempCode does not shift or
             ' skip them.
             While m.Success
-                Dim XmlAct As New Clsxml("ActConfig\" & ActName & "\采集规则.xml")
+                Dim XmlAct As New Clsxml("ActConfig/" & ActName & "/采集规则.xml")
                 Dim Url As String = m.Groups(2).Value
                 Dim LoadName As String = SysFunction.Cfun.FormatName
                 ' Each file goes to a uniquely named temporary file. It is read with the rule's
                 ' encoding and then deleted.
-                If SysFunction.Cfil.DownWebFile(Url, "Temp\TempTXT\" & LoadName & ".txt") = True Then
-                    Dim content As String = SysFunction.Cfil.ReadTxt("Temp\TempTXT\" & LoadName & ".txt", XmlAct.GetNodeXml("正文规则", "TXT文件编码"))
-                    SysFunction.Cfil.DelFile("Temp\TempTxT\" & LoadName & ".txt")
+                If SysFunction.Cfil.DownWebFile(Url, "Temp/TempTXT/" & LoadName & ".txt") = True Then
+                    Dim content As String = SysFunction.Cfil.ReadTxt("Temp/TempTXT/" & LoadName & ".txt", XmlAct.GetNodeXml("正文规则", "TXT文件编码"))
+                    SysFunction.Cfil.DelFile("Temp/TempTXT/" & LoadName & ".txt")
                     ' Every occurrence of the address is replaced by the file text, then the
                     ' rule's start and end markers are removed.
                     TempCode = TempCode.Replace(Url, content)
@@ -396,10 +396,10 @@ Public Class ClsDownBook
             While m.Success
                 Dim Url As String = m.Groups(2).Value
                 Dim LoadName As String = SysFunction.Cfun.FormatName
-                If SysFunction.Cfil.DownWebFile(Url, "Book\" & Path & "\IMG\" & LoadName & ".jpg") = True Then
+                If SysFunction.Cfil.DownWebFile(Url, "Book/" & Path & "/IMG/" & LoadName & ".jpg") = True Then
                     ' Replace changes every occurrence of the same address, so a repeated image is
                     ' stored once per match but all references point to the last copy.
-                    TempCode = TempCode.Replace(Url, "[$path$]\book\" & Path & "\IMG\" & LoadName & ".jpg")
+                    TempCode = TempCode.Replace(Url, "[$path$]/Book/" & Path & "/IMG/" & LoadName & ".jpg")
                 Else
                     Return "Errr"
                 End If

@@ -12,12 +12,12 @@ Public Class ClsGetWebCode
         Dim HtmlStr As String
         Try
             If IsClinet = "True" Then '判断是否使用客户端方式获取采集
-                SysFunction.Cfil.AddFolder("Temp\HtmlCode\" & Randis) '添加临时文件夹
-                SysFunction.Cfil.CopyFile("GetWebCode.exe", "Temp\HtmlCode\" & Randis & "\" & Randis & ".exe") '添加中介exe程序
-                SysFunction.Cfil.SaveTxt("Temp\HtmlCode\" & Randis & "\Temp", Url, "GB2312") '存储采集链接
+                SysFunction.Cfil.AddFolder("Temp/HtmlCode/" & Randis) '添加临时文件夹
+                SysFunction.Cfil.CopyFile("GetWebCode.exe", "Temp/HtmlCode/" & Randis & "/" & Randis & ".exe") '添加中介exe程序
+                SysFunction.Cfil.SaveTxt("Temp/HtmlCode/" & Randis & "/Temp", Url, "GB2312") '存储采集链接
                 Dim path As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.System) '不明
                 Dim procStartinfo As New System.Diagnostics.ProcessStartInfo
-                procStartinfo.FileName = "Temp\HtmlCode\" & Randis & "\" & Randis & ".exe"
+                procStartinfo.FileName = "Temp/HtmlCode/" & Randis & "/" & Randis & ".exe"
                 Dim proc As Diagnostics.Process
                 proc = System.Diagnostics.Process.Start(procStartinfo) '启动中介exe程序
                 proc.WaitForInputIdle()
@@ -28,8 +28,8 @@ Public Class ClsGetWebCode
                         proc.Kill()
                     End If
                 End If
-                HtmlStr = SysFunction.Cfil.ReadTxt("Temp\HtmlCode\" & Randis & "\Temp", "GB2312") '读取获取的源码
-                SysFunction.Cfil.DelFolder("Temp\HtmlCode\" & Randis) '删除临时文件夹
+                HtmlStr = SysFunction.Cfil.ReadTxt("Temp/HtmlCode/" & Randis & "/Temp", "GB2312") '读取获取的源码
+                SysFunction.Cfil.DelFolder("Temp/HtmlCode/" & Randis) '删除临时文件夹
             Else
                 HtmlStr = GetCodeIsXML(Url, IsGB2312)
             End If
@@ -40,14 +40,14 @@ Public Class ClsGetWebCode
             End If
         Catch ex As Exception
             ' Removes the temp folder on failure as well.
-            SysFunction.Cfil.DelFolder("Temp\HtmlCode\" & Randis)
+            SysFunction.Cfil.DelFolder("Temp/HtmlCode/" & Randis)
             GetCode = "Errr"
         End Try
     End Function
 
     ''' <summary>
-    ''' Sends a synchronous POST through the COM XMLHttp object. "GB2312" decodes the raw bytes with
-    ''' the system ANSI code page; otherwise the object's own text decoding is used.
+    ''' Sends a synchronous POST through the COM XMLHttp object. "GB2312" decodes the raw bytes as
+    ''' GB2312; otherwise the object's own text decoding is used.
     ''' </summary>
     Private Function GetCodeIsXML(ByVal url_Link As String, ByVal IsGb2312 As String) As String
         Dim result As String
@@ -60,7 +60,7 @@ Public Class ClsGetWebCode
                 .Send()
                 If IsGb2312 = "GB2312" Then
                     ob = .ResponseBody
-                    res = System.Text.Encoding.Default.GetString(ob) '编码
+                    res = System.Text.Encoding.GetEncoding("GB2312").GetString(ob) '编码
 
                 Else
                     ob = .ResponseText

@@ -1,14 +1,6 @@
 Public Class Clsini
 
     Private BKchrstr As String '存放字符串
-    Private Declare Function GetPrivateProfileString Lib "kernel32" Alias _
-    "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName _
-    As String, ByVal lpDefault As String, ByVal lpReturnedString As String, _
-    ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Private Declare Function WritePrivateProfileString Lib "kernel32" Alias _
-    "WritePrivateProfileStringA" (ByVal lpApplicationName As String, _
-    ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As _
-    Integer
     ''' <summary>
     ''' Pads the buffer to 256 characters. The API writes values into it, and longer values are cut
     ''' to fit.

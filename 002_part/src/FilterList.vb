@@ -33,7 +33,7 @@ Public Class FilterList
         Dim xdoc As New XmlDocument
         ' The file path is StartupPath\ActConfig\<rule name>\<Etemp>.xml. The delete handler
         ' builds the same path, so the two must stay in step.
-        xdoc.Load(Application.StartupPath & "\ActConfig\" & EName & "\" & Etemp & ".xml")
+        xdoc.Load(Application.StartupPath & "/ActConfig/" & EName & "/" & Etemp & ".xml")
         Dim xtor As XmlNodeList = xdoc.SelectSingleNode("Root").ChildNodes
 
         Dim TempID, FlInfo, FlInfo1, FlInfo2 As String
@@ -65,7 +65,7 @@ Public Class FilterList
         If DataGridView1.CurrentRow IsNot Nothing AndAlso MessageBox.Show("记录删除后，将不能恢复！", "警告", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = DialogResult.OK Then
             Dim Temps As String
             Temps = DataGridView1.CurrentRow.Cells("ID").Value
-            Dim xmlhandle As New Clsxml(Application.StartupPath & "\ActConfig\" & EName & "\" & Etemp & ".xml")
+            Dim xmlhandle As New Clsxml(Application.StartupPath & "/ActConfig/" & EName & "/" & Etemp & ".xml")
             xmlhandle.DelNodeXml(Temps)
             ' Reload from the file so the grid shows the rule list as it is after the delete.
             Call Load_List()

@@ -23,11 +23,12 @@ Public Class Main
 
         '预加载数据
         MyDs.Open("DataDB.mdb")
-        Cfil.AddFolder(Application.StartupPath & "\Temp\TempTXT")
-        Cfil.AddFolder(Application.StartupPath & "\Temp\HtmlCode")
+        Cfil.AddFolder(Application.StartupPath & "/Temp/TempTXT")
+        Cfil.AddFolder(Application.StartupPath & "/Temp/HtmlCode")
         My.Application.DoEvents()
 
         LoadBookShelf()
+        If Cini.Getini("Config", "AutoUpBook", "No", "Config.ini") = "Yes" Then UpBookAll()
     End Sub
 #End Region
 
@@ -77,7 +78,7 @@ Public Class Main
     Private Sub 导航_停止_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 导航_停止.Click
         Down_IsOff = "Stop"
         '删除下载暂存文件
-        Cfil.DelFile(Application.StartupPath & "\Temp\TempDownBook.xml")
+        Cfil.DelFile(Application.StartupPath & "/Temp/TempDownBook.xml")
     End Sub
 
     ''' <summary>
@@ -93,7 +94,7 @@ Public Class Main
     ''' </summary>
     Public Sub UpBookAll()
         Dim dir As New IO.DirectoryInfo("Book")
-        Dim book As Clsxml = New Clsxml("Temp\TempDownBook.xml")
+        Dim book As Clsxml = New Clsxml("Temp/TempDownBook.xml")
         For Each NewDir As IO.DirectoryInfo In dir.GetDirectories()
 
             book.AddAppNode("down", NewDir.Name, "down")
@@ -105,7 +106,7 @@ Public Class Main
     ''' 更新单本书籍
     ''' </summary>
     Public Sub UpBookOne(ByVal path As String)
-        Dim down As Clsxml = New Clsxml("Temp\TempDownBook.xml")
+        Dim down As Clsxml = New Clsxml("Temp/TempDownBook.xml")
         down.AddAppNode("down", path, "down") '把数据写入到缓冲文件中，
         DownBook()
     End Sub
@@ -151,7 +152,7 @@ Public Class Main
             Next
 
             Down_IsOff = "Stop"
-            Cfil.DelFile(Application.StartupPath & "\Temp\TempDownBook.xml")
+            Cfil.DelFile(Application.StartupPath & "/Temp/TempDownBook.xml")
 
             导航_更新.Visible = True
             导航_停止.Visible = False
@@ -185,14 +186,14 @@ Public Class Main
         Show_MainPage = "BookShelf"
         目前正在浏览ToolStripMenuItem.Text = "目前正在浏览：藏书架"
         Dim BookShelfCode As String
-        BookShelfCode = Cfil.ReadTxt("Skin\淡墨\BookShelf.html", "GB2312")
+        BookShelfCode = Cfil.ReadTxt("Skin/淡墨/BookShelf.html", "GB2312")
         Dim BookListCode As String
-        BookListCode = Cfil.ReadTxt("Skin\淡墨\BookShelfBook.html", "GB2312")
+        BookListCode = Cfil.ReadTxt("Skin/淡墨/BookShelfBook.html", "GB2312")
 
         Dim dir As New IO.DirectoryInfo("Book")
         Dim ShelfBook As String = ""
         For Each NewDir As IO.DirectoryInfo In dir.GetDirectories()
-            Dim bookconfig As Clsxml = New Clsxml("Book\" & NewDir.Name & "\Config.xml")
+            Dim bookconfig As Clsxml = New Clsxml("Book/" & NewDir.Name & "/Config.xml")
             ShelfBook = ShelfBook & Cfun.ReplaceStr(BookListCode, "[$书籍名称$]", bookconfig.GetNodeXml("书籍信息", "书籍名称"))
             ShelfBook = Cfun.ReplaceStr(ShelfBook, "[$封面$]", bookconfig.GetNodeXml("书籍信息", "书籍封面"))
             ShelfBook = Cfun.ReplaceStr(ShelfBook, "[$书籍作者$]", bookconfig.GetNodeXml("书籍信息", "书籍作者"))
@@ -211,8 +212,8 @@ Public Class Main
     Public Sub ShowBookPage(ByVal Path As String)
         Show_MainPage = "BookList"
         Dim BookHtmlCode As String
-        BookHtmlCode = Cfil.ReadTxt(Application.StartupPath & "\Skin\淡墨\BookPage.html", "GB2312") '读取模板
-        Dim bookconfig As Clsxml = New Clsxml(Application.StartupPath & "\Book\" & Path & "\Config.xml")
+        BookHtmlCode = Cfil.ReadTxt(Application.StartupPath & "/Skin/淡墨/BookPage.html", "GB2312") '读取模板
+        Dim bookconfig As Clsxml = New Clsxml(Application.StartupPath & "/Book/" & Path & "/Config.xml")
         目前正在浏览ToolStripMenuItem.Text = "目前正在浏览：书籍-" & bookconfig.GetNodeXml("书籍信息", "书籍名称")
         BookHtmlCode = Cfun.ReplaceStr(BookHtmlCode, "[$书籍名称$]", bookconfig.GetNodeXml("书籍信息", "书籍名称"))
         Show_BookName = bookconfig.GetNodeXml("书籍信息", "书籍名称")
@@ -222,7 +223,7 @@ Public Class Main
         BookHtmlCode = Cfun.ReplaceStr(BookHtmlCode, "[$封面$]", bookconfig.GetNodeXml("书籍信息", "书籍封面"))
 
         Dim DB As New ClsAccess
-        DB.Open(Application.StartupPath & "\Book\" & Path & "\Book.mdb")
+        DB.Open(Application.StartupPath & "/Book/" & Path & "/Book.mdb")
 
         Dim Vol As OleDb.OleDbDataReader = DB.Read("Select * From BookVol Order by Sort Asc")
         Dim booklist As String
@@ -269,12 +270,11 @@ Public Class Main
         Show_BookPath = Path
         Show_MainPage = "BookContent"
         Dim HtmlCode As String
-        HtmlCode = Cfil.ReadTxt("Skin\淡墨\Content.html", "GB2312")
-        HtmlCode = HtmlCode.Replace("[$path$]", Application.StartupPath) '同样是应用程序目录路径.修改html代码再输出到浏览器.
+        HtmlCode = Cfil.ReadTxt("Skin/淡墨/Content.html", "GB2312")
 
 
         Dim dbc As New ClsAccess
-        dbc.Open("Book\" & Path & "\Book.mdb")
+        dbc.Open("Book/" & Path & "/Book.mdb")
         Dim BookCont As OleDb.OleDbDataReader = dbc.Read("Select * From BookList Where ID=" & ID)
         If BookCont.HasRows = True Then
             BookCont.Read()
@@ -312,6 +312,7 @@ Public Class Main
         BookCont.Close()
         dbc.Written("Update BookList Set IsNew='99' where ID=" & ID)
         dbc.Close()
+        HtmlCode = HtmlCode.Replace("[$path$]", Application.StartupPath) '同样是应用程序目录路径.修改html代码再输出到浏览器.
         内容.DocumentText = HtmlCode '输出到浏览器
         Dim i As Integer = 0
         For i = 0 To BookList.Rows.Count - 1 '标记已读
@@ -333,7 +334,7 @@ Public Class Main
     Private Sub LoadBookList(ByVal Path As String)
         BookList.Rows.Clear()
         Dim dbc As New ClsAccess
-        dbc.Open(Application.StartupPath & "\Book\" & Path & "\Book.mdb")
+        dbc.Open(Application.StartupPath & "/Book/" & Path & "/Book.mdb")
         Dim Vol As OleDb.OleDbDataReader = dbc.Read("Select * From BookVol Order by Sort Asc")
         If Vol.HasRows Then
             Do While Vol.Read = True
@@ -380,7 +381,7 @@ Public Class Main
     ''' </summary>
     Public Function DelBook(ByVal BookPath As String) As Boolean
         On Error Resume Next
-        Cfil.DelFolder("Book\" & BookPath)
+        Cfil.DelFolder("Book/" & BookPath)
         LoadBookShelf()
     End Function
 

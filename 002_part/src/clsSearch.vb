@@ -25,14 +25,14 @@ Public Class ClsSearch
         If SysFunction.Search_IsOff = False Then Exit Sub
         Try
 
-            If Dir("Temp\TempSearchBook.xml") = "" Then Exit Sub
+            If Dir("Temp/TempSearchBook.xml") = "" Then Exit Sub
 
             doc = New System.Xml.XmlDocument
 
             ' The queue file is loaded, its first entry removed and the file saved under one lock,
             ' so calls on this instance never take the same entry twice.
             SyncLock (Me)
-                doc.Load("Temp\TempSearchBook.xml")
+                doc.Load("Temp/TempSearchBook.xml")
 
                 Dim objRoot As System.Xml.XmlNode = doc.SelectSingleNode("Root")
                 Dim objSearch As System.Xml.XmlNode = objRoot.SelectSingleNode("Search")
@@ -46,7 +46,7 @@ Public Class ClsSearch
                 objSearch.RemoveChild(ObjFirstChild)
 
 
-                doc.Save("Temp\TempSearchBook.xml")
+                doc.Save("Temp/TempSearchBook.xml")
             End SyncLock
 
             SearchBookOne(TempBookAct, TempBookKey)
@@ -61,7 +61,7 @@ Public Class ClsSearch
 
     Private Sub SearchBookOne(ByVal ActName As String, ByVal SearchKey As String)
 
-        Dim Clsxml As Clsxml = New Clsxml("ActConfig\" & ActName & "\采集规则.xml")
+        Dim Clsxml As Clsxml = New Clsxml("ActConfig/" & ActName & "/采集规则.xml")
 
         Dim SearchUrl, RStr As String
 
@@ -88,11 +88,11 @@ Public Class ClsSearch
 
             If SysFunction.Search_IsOff = False Then Exit Sub
 
-            BookName = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Bookarr(mi), Clsxml.GetNodeXml("搜索规则", "书名开始"), Clsxml.GetNodeXml("搜索规则", "书名结束"), "False"), "ActConfig\" & ActName & "\书籍名称过滤.xml")
+            BookName = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Bookarr(mi), Clsxml.GetNodeXml("搜索规则", "书名开始"), Clsxml.GetNodeXml("搜索规则", "书名结束"), "False"), "ActConfig/" & ActName & "/书籍名称过滤.xml")
 
             If BookName = "Errr" Or BookName = "" Then GoTo NextOne
 
-            BookUrl = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Trim(Bookarr(mi)), Clsxml.GetNodeXml("搜索规则", "书页开始"), Clsxml.GetNodeXml("搜索规则", "书页结束"), "False"), "ActConfig\" & ActName & "\书籍地址过滤.xml")
+            BookUrl = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Trim(Bookarr(mi)), Clsxml.GetNodeXml("搜索规则", "书页开始"), Clsxml.GetNodeXml("搜索规则", "书页结束"), "False"), "ActConfig/" & ActName & "/书籍地址过滤.xml")
 
             ' Relative book links get the site's absolute page prefix.
             If BookUrl.ToLower.StartsWith("http://") = False And BookUrl.ToLower.StartsWith("https://") = False Then BookUrl = Clsxml.GetNodeXml("书页规则", "书页绝对地址") & BookUrl
