@@ -25,6 +25,8 @@ Public Class ActList
         Me.DataGridView1.Columns(1).SortMode = DataGridViewColumnSortMode.NotSortable
         Dim MyReader As OleDbDataReader = SysFunction.MyDs.Read("Select * From ActList Order By Yx Asc")
         If MyReader.HasRows = True Then
+            Me.Button1.Enabled = True
+            Me.Button2.Enabled = True
             Do While MyReader.Read
                 Me.DataGridView1.Rows.Add(MyReader("Yx"), MyReader("Name"))
             Loop

@@ -157,7 +157,7 @@ Public Class Main
             导航_更新.Visible = True
             导航_停止.Visible = False
 
-            TextBox1.BeginInvoke(New System.EventHandler(AddressOf SetStatus), New Object() {"书籍下载结束"})
+            TextBox1.BeginInvoke(New System.EventHandler(AddressOf SetStatus), New Object() {"书籍下载结束", System.EventArgs.Empty})
 
 
             If Show_MainPage = "BookShelf" Then LoadBookShelf()
@@ -169,7 +169,7 @@ Public Class Main
     Private DownThr(0) As Thread
     Private WithEvents MyDown As New ClsDownBook
     Private Sub MyDown_MyEvent(ByVal nReturn As String) Handles MyDown.ReturnMsg
-        TextBox1.BeginInvoke(New System.EventHandler(AddressOf SetStatus), New Object() {nReturn})
+        TextBox1.BeginInvoke(New System.EventHandler(AddressOf SetStatus), New Object() {nReturn, System.EventArgs.Empty})
     End Sub
 
     Sub SetStatus(ByVal TempStatus As Object, ByVal e As System.EventArgs)

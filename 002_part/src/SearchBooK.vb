@@ -40,7 +40,7 @@ Public Class SearchBooK
     End Sub
 
     Private Sub MySearch_ReturnMsg(ByVal nReturn As ClsSearch.OutMsg) Handles MySearch.ReturnMsg
-        DataGridView1.BeginInvoke(New System.EventHandler(AddressOf AddBook), New Object() {nReturn})
+        DataGridView1.BeginInvoke(New System.EventHandler(AddressOf AddBook), New Object() {nReturn, System.EventArgs.Empty})
     End Sub
 
     Sub AddBook(ByVal TempBook As Object, ByVal e As System.EventArgs)

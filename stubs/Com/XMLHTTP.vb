@@ -14,11 +14,18 @@ Public Class XMLHTTP
     End Sub
 
     ''' <summary>
-    ''' Sends the request with an empty body and keeps the whole answer.
+    ''' Sends the request with an empty body and keeps the whole answer, an error page too; only a
+    ''' server that does not answer throws.
     ''' </summary>
     Public Sub Send()
         If Request.Method <> "GET" And Request.Method <> "HEAD" Then Request.ContentLength = 0
-        Using Response As System.Net.HttpWebResponse = CType(Request.GetResponse(), System.Net.HttpWebResponse)
+        Dim Answer As System.Net.WebResponse
+        Try
+            Answer = Request.GetResponse()
+        Catch ex As System.Net.WebException When ex.Response IsNot Nothing
+            Answer = ex.Response
+        End Try
+        Using Response As System.Net.WebResponse = Answer
             Dim ContentType As String = Response.ContentType & ""
             If ContentType.ToLower.Contains("charset=") Then Charset = Split(ContentType.Substring(ContentType.ToLower.IndexOf("charset=") + 8), ";")(0)
             Using Stream As New IO.MemoryStream

@@ -180,6 +180,13 @@ Namespace Mono.WebKit
         Public Sub Go(ByVal url As String)
             Owner.Open(url)
         End Sub
+
+        ''' <summary>
+        ''' WebBrowser.Refresh calls this whenever the window is enabled or disabled. Nothing is drawn,
+        ''' so the page held stays as it is.
+        ''' </summary>
+        Public Sub Reload(ByVal opt As ReloadOption)
+        End Sub
     End Class
 
     ''' <summary>
