@@ -39,14 +39,23 @@ Public Class CollectorTests
 
     <Fact>
     Public Sub A_new_rule_keeps_its_markers_and_boxes_and_is_listed_by_priority()
-        SysFunction.MyDs.Written("Insert Into ActList(Name,Yx) Values('后',5)")
         Dim Listed As New List(Of String)
+        Dim Added As Integer
         OpenList("", Sub(Open)
                          If TypeOf Open Is ActList Then
-                             CType(Open, ActList).新增.PerformClick()
-                             For Each Row As DataGridViewRow In CType(Open, ActList).DataGridView1.Rows
+                             Dim List As ActList = Open
+                             List.新增.PerformClick()
+                             Listed.Add(List.Button1.Enabled And List.Button2.Enabled)
+                             List.新增.PerformClick()
+                             For Each Row As DataGridViewRow In List.DataGridView1.Rows
                                  Listed.Add(Row.Cells(1).Value)
                              Next
+                         ElseIf TypeOf Open Is ActConfig And Added = 0 Then
+                             Added += 1
+                             CType(Open, ActConfig).规则名称.Text = "后"
+                             CType(Open, ActConfig).优先级.Text = "5"
+                             CType(Open, ActConfig).Button2.PerformClick()
+                             Open.Close()
                          ElseIf TypeOf Open Is ActConfig Then
                              Dim Config As ActConfig = Open
                              Config.规则名称.Text = "新规则"
@@ -63,7 +72,7 @@ Public Class CollectorTests
                          End If
                      End Sub)
         Assert.Equal({"新规则:1", "后:5"}, Rules())
-        Assert.Equal({"新规则", "后"}, Listed)
+        Assert.Equal({"True", "新规则", "后"}, Listed)
         Assert.Contains("保存完毕！", User.Said)
         Dim Saved As New Clsxml("ActConfig/新规则/采集规则.xml")
         Assert.Equal("3000", Saved.GetNodeXml("搜索规则", "超时时间"))

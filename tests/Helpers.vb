@@ -12,6 +12,8 @@ Public Class Site
     Implements IDisposable
 
     Public ReadOnly Url As String
+    Public Asked As New List(Of String)
+    Public Delay As Integer
     Private Pages As New Dictionary(Of String, KeyValuePair(Of String, Byte()))
     Private Listener As New HttpListener
 
@@ -47,6 +49,10 @@ Public Class Site
             Do
                 Dim Context As HttpListenerContext = Listener.GetContext()
                 Dim Path As String = Context.Request.Url.AbsolutePath.TrimStart("/"c)
+                SyncLock Asked
+                    Asked.Add(Context.Request.RawUrl.TrimStart("/"c))
+                End SyncLock
+                Threading.Thread.Sleep(Delay)
                 If Pages.ContainsKey(Path) Then
                     Context.Response.ContentType = Pages(Path).Key
                     Context.Response.OutputStream.Write(Pages(Path).Value, 0, Pages(Path).Value.Length)
