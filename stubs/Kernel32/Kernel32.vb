@@ -38,7 +38,7 @@ Module Kernel32
                 Loop
                 Lines.Insert(Last, lpKeyName & "=" & lpString)
             End If
-            IO.File.WriteAllLines(lpFileName, Lines.ToArray, System.Text.Encoding.Default)
+            IO.File.WriteAllLines(lpFileName, Lines.ToArray)
             Return 1
         Catch ex As Exception
             Return 0
@@ -46,7 +46,7 @@ Module Kernel32
     End Function
 
     Private Function ReadIni(ByVal FileName As String) As String()
-        If IO.File.Exists(FileName) Then Return IO.File.ReadAllLines(FileName, System.Text.Encoding.Default)
+        If IO.File.Exists(FileName) Then Return IO.File.ReadAllLines(FileName)
         Return New String() {}
     End Function
 
