@@ -79,6 +79,7 @@ Public Class Driver
     Public Said As New List(Of String)
 
     Private Handled As List(Of Form)
+    Private Seen As New List(Of Form)
     Private Drive As Action(Of Form)
 
     Public Sub Run(ByVal Act As Action, Optional ByVal Drive As Action(Of Form) = Nothing)
@@ -93,7 +94,8 @@ Public Class Driver
     End Sub
 
     ''' <summary>
-    ''' A timer that looks for new windows. A timer does not tick again until its handler returns, so
+    ''' A timer that looks for new windows, and takes one on the tick after it was first seen, once
+    ''' it has settled. A timer does not tick again until its handler returns, so
     ''' while a window is driven (and opens windows of its own) a new timer takes over.
     ''' </summary>
     Private Function Watch() As Timer
@@ -106,6 +108,10 @@ Public Class Driver
     Private Sub Look(ByVal sender As Object, ByVal e As EventArgs)
         For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList
             If Not Open.Visible OrElse Handled.Contains(Open) Then Continue For
+            If Not Seen.Contains(Open) Then
+                Seen.Add(Open)
+                Continue For
+            End If
             Handled.Add(Open)
             If Open.GetType.Name = "MessageBoxForm" Then
                 Said.Add(Field(Open, "msgbox_text"))

@@ -85,7 +85,7 @@ Public Class SearchTests
                              Form.Button3.PerformClick()
                              Form.Button3.PerformClick()
                          End Sub)
-            Assert.True(Driver.WaitFor(Function() SysFunction.Down_IsOff = "Stop"))
+            Assert.True(Driver.WaitFor(Function() Not SysFunction.DBookThr.IsAlive))
             Window.Close()
             Assert.Equal({"书架上已有此书：测试之书"}, User.Said)
             Assert.True(Directory.Exists("Book/测试之书/IMG"))

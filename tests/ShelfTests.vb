@@ -23,7 +23,7 @@ Public Class ShelfTests
     ''' </summary>
     Private Sub Download(ByVal Act As Action)
         Act()
-        Assert.True(Driver.WaitFor(Function() SysFunction.Down_IsOff = "Stop" AndAlso Window.TextBox1.Text.Contains("书籍下载结束")))
+        Assert.True(Driver.WaitFor(Function() Not SysFunction.DBookThr.IsAlive AndAlso Window.TextBox1.Text.Contains("书籍下载结束")))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
