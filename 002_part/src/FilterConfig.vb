@@ -8,6 +8,7 @@ Public Class FilterConfig
     ''' entry's element name.
     ''' </summary>
     Dim TempStr, TempID, Etemp, EName As String
+    Dim Temp As Clsxml
 
     Private Sub FilterConfig_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
@@ -20,7 +21,7 @@ Public Class FilterConfig
         EName = FilterList.EName
         过滤方式.SelectedIndex = 0
         过滤方式.DropDownStyle = ComboBoxStyle.DropDownList
-        Dim Temp As New Clsxml(Application.StartupPath & "/ActConfig/" & EName & "/" & Etemp & ".xml")
+        Temp = New Clsxml(Application.StartupPath & "/ActConfig/" & EName & "/" & Etemp & ".xml")
         If TempStr = "编辑" Then
             过滤方式.Text = Temp.GetNodeXml(TempID, "过滤方式")
             字符标识1.Text = Temp.GetNodeXml(TempID, "字符标识1")
@@ -38,7 +39,6 @@ Public Class FilterConfig
             MsgBox("字符标识1不能为空！", MsgBoxStyle.Exclamation, "警告")
         Else
             Cfil.AddFolder(Application.StartupPath & "/ActConfig/" & EName)
-            Dim Temp As New Clsxml(Application.StartupPath & "/ActConfig/" & EName & "/" & Etemp & ".xml")
             Temp.AddAppNode(TempID, "过滤方式", 过滤方式.Text)
             Temp.AddAppNode(TempID, "字符标识1", 字符标识1.Text)
             Temp.AddAppNode(TempID, "字符标识2", 字符标识2.Text)

@@ -33,7 +33,7 @@ Namespace Global.System.Data.OleDb
             If Not IO.File.Exists(File) Then Throw New IO.FileNotFoundException("数据库不存在", File)
             ' WAL lets the window read a book while the download thread writes it; a locked file is
             ' waited on for up to 30 seconds.
-            Db = New SqliteConnection("Data Source=" & File & ";FailIfMissing=True;Default Timeout=30;Journal Mode=WAL")
+            Db = New SqliteConnection("Data Source=" & File & ";Default Timeout=30;Journal Mode=WAL")
             Db.Open()
         End Sub
 
