@@ -102,6 +102,28 @@ Public Class CollectorTests
     End Sub
 
     <Fact>
+    Public Sub A_letter_in_the_timeout_empties_the_box_and_a_number_is_saved_after()
+        Dim Left As String = Nothing
+        OpenList("", Sub(Open)
+                         If TypeOf Open Is ActList Then
+                             CType(Open, ActList).新增.PerformClick()
+                         ElseIf TypeOf Open Is ActConfig Then
+                             Dim Config As ActConfig = Open
+                             Config.规则名称.Text = "数字"
+                             Config.超时时间.Text = "x"
+                             Left = Config.超时时间.Text
+                             Config.超时时间.Text = "5000"
+                             Config.Button2.PerformClick()
+                             Config.Close()
+                         End If
+                     End Sub)
+        Assert.Equal("", Left)
+        Assert.Contains("超时时间只能是数字", User.Said)
+        Assert.Equal({"数字:2"}, Rules())
+        Assert.Equal("5000", New Clsxml("ActConfig/数字/采集规则.xml").GetNodeXml("搜索规则", "超时时间"))
+    End Sub
+
+    <Fact>
     Public Sub Editing_shows_every_saved_field_and_keeps_a_change()
         Rule("规则甲", "http://127.0.0.1:9/", Yx:=3)
         Dim Shown As New List(Of String)

@@ -337,14 +337,14 @@ Public Class ActConfig
         ' Runs on every keystroke. IsNumeric accepts forms such as "-5", "2.5" and "1e3". Empty
         ' text fails the test, so deleting the last character also shows the message.
         If Not IsNumeric(超时时间.Text) Then
-            超时时间.Text = vbNullString
+            超时时间.Text = ""
             MsgBox("超时时间只能是数字")
         End If
     End Sub
 
     Private Sub 优先级_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 优先级.TextChanged
         If Not IsNumeric(优先级.Text) Then
-            优先级.Text = vbNullString
+            优先级.Text = ""
             MsgBox("优先级只能是数字")
         End If
     End Sub
