@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Dialog for creating or editing one scraping rule. The rule's name and priority go to the ActList
-''' table, and every other field goes to StartupPath\ActConfig\&lt;rule name&gt;\采集规则.xml.
+''' table, and every other field goes to StartupPath/ActConfig/&lt;rule name&gt;/采集规则.xml.
 ''' </summary>
 Public Class ActConfig
     ''' <summary>

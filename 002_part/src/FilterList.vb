@@ -31,7 +31,7 @@ Public Class FilterList
 
         Dim xn As XmlNode '读取过滤规则
         Dim xdoc As New XmlDocument
-        ' The file path is StartupPath\ActConfig\<rule name>\<Etemp>.xml. The delete handler
+        ' The file path is StartupPath/ActConfig/<rule name>/<Etemp>.xml. The delete handler
         ' builds the same path, so the two must stay in step.
         xdoc.Load(Application.StartupPath & "/ActConfig/" & EName & "/" & Etemp & ".xml")
         Dim xtor As XmlNodeList = xdoc.SelectSingleNode("Root").ChildNodes
