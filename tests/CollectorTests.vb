@@ -159,9 +159,15 @@ Public Class CollectorTests
 
     <Fact>
     Public Sub An_exported_rule_comes_back_on_import_with_priority_2()
+        Dim Exportable As Boolean = True
+        OpenList("", Sub(Open) Exportable = CType(Open, ActList).Button4.Enabled)
+        Assert.False(Exportable)
         Rule("规则乙", "http://127.0.0.1:9/", Yx:=9)
         Directory.CreateDirectory("Export")
         Dim Folder As String = Path.GetFullPath("Export")
+        OpenList("规则乙", Sub(Open)
+                            If TypeOf Open Is ActList Then CType(Open, ActList).Button4.PerformClick() Else Open.Close()
+                        End Sub)
         OpenList("规则乙", Sub(Open)
                             If TypeOf Open Is ActList Then
                                 CType(Open, ActList).FolderBrowserDialog1.SelectedPath = Folder
@@ -173,16 +179,20 @@ Public Class CollectorTests
         Assert.True(File.Exists("Export/规则乙/采集规则.xml"))
         SysFunction.MyDs.Written("Delete From ActList")
         Directory.Delete("ActConfig", True)
-        OpenList("", Sub(Open)
-                         If TypeOf Open Is ActList Then
-                             CType(Open, ActList).FolderBrowserDialog1.SelectedPath = Folder & "/规则乙"
-                             CType(Open, ActList).Button3.PerformClick()
-                         Else
-                             Open.AcceptButton.PerformClick()
-                         End If
-                     End Sub)
+        Dim Import As Action = Sub() OpenList("", Sub(Open)
+                                                      If TypeOf Open Is ActList Then
+                                                          CType(Open, ActList).FolderBrowserDialog1.SelectedPath = Folder & "/规则乙"
+                                                          CType(Open, ActList).Button3.PerformClick()
+                                                      Else
+                                                          Open.AcceptButton.PerformClick()
+                                                      End If
+                                                  End Sub)
+        Import()
         Assert.Equal({"规则导出完毕", "如果系统中已有相同名称的规则，旧规则将会被覆盖，是否继续导入规则：规则乙 ！", "规则导入完毕"}, User.Said)
         Assert.Equal({"规则乙:2"}, Rules())
+        SysFunction.MyDs.Written("Update ActList Set Yx=4")
+        Import()
+        Assert.Equal({"规则乙:4"}, Rules())
         Assert.Equal("<li>", New Clsxml("ActConfig/规则乙/采集规则.xml").GetNodeXml("目录规则", "章节分割"))
     End Sub
 

@@ -27,7 +27,7 @@ Public Class FunctionTests
     Public Sub Html_is_encoded_for_storage_and_decoded_back()
         Dim Stored As String = Cfun.HtmlEncode("<a href=""x"">A & B</a>" & vbLf & vbLf & "next" & vbLf & "line")
         Assert.Equal("&lt;a&nbsp;href=&quot;x&quot;&gt;A&nbsp;&amp;&nbsp;B&lt;/a&gt;</P><P> next<BR> line", Stored)
-        Assert.Equal("<a href=""x"">A & B</a>" & vbLf & vbLf & "next" & vbLf & " line", Cfun.HtmlDecode(Stored))
+        Assert.Equal("<a href=""x"">A & B</a>" & vbLf & vbLf & "next" & vbLf & "line", Cfun.HtmlDecode(Stored))
     End Sub
 
     <Fact>
@@ -35,6 +35,7 @@ Public Class FunctionTests
         Directory.CreateDirectory("Temp")
         File.Delete("Temp/filter.xml")
         Dim Filter As New Clsxml("Temp/filter.xml")
+        Filter.AddAppNode("F0", "过滤方式", "直接替换")
         Filter.AddAppNode("F1", "过滤方式", "直接替换")
         Filter.AddAppNode("F1", "字符标识1", "广告")
         Filter.AddAppNode("F2", "过滤方式", "条件过滤")

@@ -37,14 +37,18 @@ Public Class SearchTests
     Public Sub A_keyword_lists_the_books_of_every_rule()
         Using First As New Site, Second As New Site
             Book(First)
-            Second.Add("search.html", "<ul><li><a href=""b.html"">乙书</a></li><li><a href=""$site$c.html"">丙书</a></li></ul>")
+            Second.Add("search.html", "<ul><li><a href=""b.html"">乙书</a></li><li><b class=""x"">无链书</a></li><li><a href=""$site$c.html"">丙书</a></li></ul>")
             Rule("甲", First.Url)
             Rule("乙", Second.Url, Yx:=1)
+            Rule("丙", "http://127.0.0.1:9/")
             Dim Rows As List(Of String) = Nothing
+            Dim Ended As Boolean
             Search("书", Sub(Form)
-                            Driver.WaitFor(Function() Form.DataGridView1.Rows.Count = 3)
+                            Ended = Driver.WaitFor(Function() SysFunction.Search_Thri = 0 AndAlso Form.DataGridView1.Rows.Count >= 3)
+                            Application.DoEvents()
                             Rows = Found(Form)
                         End Sub)
+            Assert.True(Ended)
             Assert.Equal({"丙书|乙|" & Second.Url & "c.html", "乙书|乙|" & Second.Url & "b.html", "测试之书|甲|" & First.Url & "book.html"}, Rows)
             Assert.Equal({"search.html?q=%ca%e9"}, First.Asked)
             Assert.False(SysFunction.Search_IsOff)
@@ -69,6 +73,7 @@ Public Class SearchTests
             Assert.Equal({"关键字不能为空！"}, User.Said)
             Assert.Equal(1, Web.Asked.Count)
             Assert.Empty(Rows)
+            Assert.Equal(0, SysFunction.Search_Thri)
         End Using
     End Sub
 

@@ -31,25 +31,34 @@ Public Class ShelfTests
     End Sub
 
     ''' <summary>
-    ''' A second book on another site: no volumes, chapter links with a folder in them.
+    ''' A second book on another site: no volumes, chapter links with a folder in them, and an entry
+    ''' without a link.
     ''' </summary>
     Private Sub Plain(ByVal Web As Site)
         Web.Add("book.html", "<div id=info><h1>无卷之书</h1><b>李四</b><img src=""$site$none.jpg""><i>完本</i><a href=""list.html"">目录</a><p>二</p></div>")
-        Web.Add("list.html", "<div id=list><li><a href=""c/1.html"">开篇</a></li><li><a href=""c/2.html"">终章</a></li></div>")
+        Web.Add("list.html", "<div id=list><li><a href=""c/1.html"">开篇</a></li><li><a href=""c/2.html"">终章</a></li><li><b class=""x"">无链</a></li></div>")
         Web.Add("c/1.html", "<div id=text>甲</div>")
         Web.Add("c/2.html", "<div id=text>乙</div>")
+    End Sub
+
+    ''' <summary>
+    ''' Book 一 on the first site (rule 甲) and book 二 on the second (rule 乙, no volumes), with the
+    ''' window open.
+    ''' </summary>
+    Private Sub TwoBooks(ByVal First As Site, ByVal Second As Site)
+        Book(First)
+        Plain(Second)
+        Rule("甲", First.Url)
+        Rule("乙", Second.Url, Volumes:=False)
+        Shelve("一", "甲", First.Url & "book.html")
+        Shelve("二", "乙", Second.Url & "book.html")
+        Start()
     End Sub
 
     <Fact>
     Public Sub Updating_fetches_every_book_and_reports_each_step()
         Using First As New Site, Second As New Site
-            Book(First)
-            Plain(Second)
-            Rule("甲", First.Url)
-            Rule("乙", Second.Url, Volumes:=False)
-            Shelve("一", "甲", First.Url & "book.html")
-            Shelve("二", "乙", Second.Url & "book.html")
-            Start()
+            TwoBooks(First, Second)
             Download(Sub() Window.导航_更新.PerformClick())
             Dim Config As New Clsxml("Book/一/Config.xml")
             Assert.Equal({"测试之书", "张三", "连载中", "一本书", "/Book/一/Frontc.jpg", First.Url & "list/index.html"},
@@ -155,6 +164,8 @@ Public Class ShelfTests
             Rule("甲", Web.Url)
             Shelve("一", "甲", Web.Url & "book.html")
             Shelve("二", "甲", Web.Url & "book.html")
+            Dim Config As New Clsxml("Book/二/Config.xml")
+            Config.AddAppNode("书籍信息", "书籍名称", "")
             Start()
             Download(Sub() Window.UpBookOne("二"))
             Assert.Equal(3, Chapters("二").Count)
@@ -201,6 +212,31 @@ Public Class ShelfTests
             Grid.CurrentCell = Grid.Rows(4).Cells("章节名称")
             Grid.GetType.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {EventArgs.Empty})
             Assert.Contains("正文3", Window.内容.DocumentText)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Titles_show_as_text_and_the_keys_and_the_grid_stay_inside_the_book()
+        Using First As New Site, Second As New Site
+            TwoBooks(First, Second)
+            First.Add("list/index.html", "<div id=list><h2>第一卷</h2><li><a href=""1.html"">第一章</a></li><li><a href=""2.html"">第二章<i>新</i></a></li><h2>第二卷</h2><li><a href=""3.html"">第三章</a></li><h2>第三卷</h2></div>")
+            Download(Sub() Window.导航_更新.PerformClick())
+            Window.ShowBookPage("一")
+            Assert.Contains(">第二章&lt;i&gt;新&lt;/i&gt;</a>", Window.内容.DocumentText)
+            Dim Grid As DataGridView = Window.BookList
+            Grid.CurrentCell = Grid.Rows(Grid.Rows.Count - 1).Cells("章节名称")
+            Grid.GetType.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {EventArgs.Empty})
+            Assert.Equal("第三卷", Grid.CurrentRow.Cells("章节名称").Value)
+
+            Window.ShowBookContent(2, "一")
+            Assert.Contains("<h2>第二章&lt;i&gt;新&lt;/i&gt;</h2>", Window.内容.DocumentText)
+            Window.ShowBookContent(3, "一")
+            Window.ShowBookContent(1, "二")
+            Press(Keys.Left)
+            Assert.Contains("甲", Window.内容.DocumentText)
+            Press(Keys.Right)
+            Press(Keys.Right)
+            Assert.Contains("乙", Window.内容.DocumentText)
         End Using
     End Sub
 

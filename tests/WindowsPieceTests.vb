@@ -58,7 +58,7 @@ Public Class WindowsPieceTests
         User.Run(Sub() Db.Open("Book/none.mdb"))
         Assert.Equal({"数据库打开失败！Book/none.mdb"}, User.Said)
         Assert.False(File.Exists("Book/none.mdb"))
-        Assert.Null(Db.Read("Select * From BookList"))
+        Assert.ThrowsAny(Of Exception)(Function() Db.Read("Select * From BookList"))
     End Sub
 
     <Fact>
@@ -95,5 +95,22 @@ Public Class WindowsPieceTests
             Assert.Equal("<div>预加载</div>" & vbCrLf, New ClsGetWebCode().GetCode(Web.Url & "p.html", "GB2312", 20000, "True"))
             Assert.Empty(Directory.GetDirectories("Temp/HtmlCode"))
         End Using
+        Using Slow As New Site
+            Slow.Add("p.html", "<p>慢</p>")
+            Slow.Delay = 5000
+            Assert.Equal("Errr", New ClsGetWebCode().GetCode(Slow.Url & "p.html", "GB2312", 1000, "True"))
+            Assert.DoesNotContain(Directory.GetDirectories("/proc"), Function(Folder) Started(Folder).Contains("HtmlCode"))
+        End Using
     End Sub
+
+    ''' <summary>
+    ''' The command line of a process, from its folder under /proc.
+    ''' </summary>
+    Private Function Started(ByVal Folder As String) As String
+        Try
+            Return File.ReadAllText(Folder & "/cmdline")
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
 End Class

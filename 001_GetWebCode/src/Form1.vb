@@ -17,7 +17,9 @@ Public Class Form1
         Dim HtmlStr2 As String
         HtmlStr1 = ReadTxt(Application.StartupPath & "/Temp", "GB2312")
         HtmlStr2 = GetCode(HtmlStr1)
-        SaveTxt(Application.StartupPath & "/Temp", HtmlStr2, "GB2312")
+        ' Without a page body (no page, or it failed to load) Temp keeps the address, which the
+        ' caller takes for a failure.
+        If HtmlStr2 <> "" Then SaveTxt(Application.StartupPath & "/Temp", HtmlStr2, "GB2312")
         Me.Close()
     End Sub
 
@@ -39,12 +41,12 @@ Public Class Form1
         Dim StrTemp As String = ""
         Dim line As Integer
         file = New System.IO.StreamReader(strFilePath, System.Text.Encoding.GetEncoding(TempENG))
-        ' Reads at least once and appends vbCrLf to every line, so an empty file gives one vbCrLf.
-        Do
+        ' Appends vbCrLf to every line; an empty file gives "".
+        Do Until file.EndOfStream
             Dim lineContents As String = file.ReadLine
             StrTemp += lineContents & vbCrLf
             line += 1
-        Loop Until file.EndOfStream
+        Loop
         file.Close()
 
         Return StrTemp
@@ -52,7 +54,7 @@ Public Class Form1
 
     Public Function GetCode(ByVal Url As String) As String '返回HTML
         WebBrowser1.IsWebBrowserContextMenuEnabled = False
-        WebBrowser1.ScriptErrorsSuppressed = False
+        WebBrowser1.ScriptErrorsSuppressed = True
         WebBrowser1.Navigate(Url)
         IsLoadOK = False
         ' 180000 ms is 3 minutes.

@@ -27,14 +27,16 @@ Public Class ActList
         If MyReader.HasRows = True Then
             Me.Button1.Enabled = True
             Me.Button2.Enabled = True
+            Me.Button4.Enabled = True
             Do While MyReader.Read
                 Me.DataGridView1.Rows.Add(MyReader("Yx"), MyReader("Name"))
             Loop
         Else
-            ' Edit and delete read CurrentRow, which is Nothing on an empty grid, so they are
-            ' disabled here.
+            ' Edit, delete and export read CurrentRow, which is Nothing on an empty grid, so they
+            ' are disabled here.
             Me.Button1.Enabled = False
             Me.Button2.Enabled = False
+            Me.Button4.Enabled = False
         End If
         MyReader.Close()
     End Sub
@@ -71,8 +73,8 @@ Public Class ActList
         If InputDir = Windows.Forms.DialogResult.OK Then
             My.Computer.FileSystem.CopyDirectory("ActConfig/" & Me.DataGridView1.CurrentRow.Cells("规则名称").Value, _
                                                  Me.FolderBrowserDialog1.SelectedPath & "/" & Me.DataGridView1.CurrentRow.Cells("规则名称").Value, True)
+            MsgBox("规则导出完毕")
         End If
-        MsgBox("规则导出完毕")
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -82,7 +84,7 @@ Public Class ActList
         ' Takes the text after the last slash as the rule name, e.g. "/r/abc": length 6,
         ' last "/" at 3, Right(…, 3) gives "abc".
         Dim TFileName As String = Microsoft.VisualBasic.Right(Tpath, Microsoft.VisualBasic.Len(Tpath) - Microsoft.VisualBasic.InStrRev(Tpath, "/"))
-        If MessageBox.Show("如果系统中已有相同名称的规则，旧规则将会被覆盖，是否继续导入规则：" & TFileName & " ！", "警告", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
+        If InputDir = Windows.Forms.DialogResult.OK AndAlso MessageBox.Show("如果系统中已有相同名称的规则，旧规则将会被覆盖，是否继续导入规则：" & TFileName & " ！", "警告", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
             If InputDir = Windows.Forms.DialogResult.OK Then
                 ' Overwrite is True, so same-named files in the existing rule folder are replaced.
                 My.Computer.FileSystem.CopyDirectory(Tpath, "ActConfig/" & TFileName, True)

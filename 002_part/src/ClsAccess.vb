@@ -33,8 +33,7 @@ Public Class ClsAccess
     End Function
 
     Public Function Read(ByVal strSQL As String) As OleDbDataReader
-        ' If the query fails, Nothing is returned instead of an exception.
-        On Error Resume Next
+        ' If the query fails, its exception reaches the caller.
         Dim readCmd As New OleDbCommand(strSQL, Conn)
         Return readCmd.ExecuteReader
     End Function
@@ -50,11 +49,9 @@ Public Class ClsAccess
     End Function
 
     Public Function Isrepeated(ByVal sqlStr As String) As Boolean
-        On Error Resume Next
-        If (Read(sqlStr).HasRows = True) Then
-            Return True
-        Else
-            Return False
-        End If
+        ' The reader is closed again, so it does not stay open on the shared connection.
+        Dim Reader As OleDbDataReader = Read(sqlStr)
+        Isrepeated = Reader.HasRows
+        Reader.Close()
     End Function
 End Class

@@ -69,7 +69,10 @@ Public Class ClsDownBook
             End If
             DownDs.Open("Book/" & Path & "/Book.mdb")
             Dim DownVol As Boolean = DownBookVol(BookName, BookListUrl, ActName, XmlAct)
-            If DownVol = False Then Exit Sub
+            If DownVol = False Then
+                DownDs.Close()
+                Exit Sub
+            End If
             ' In the Booklist table, 99 means pending and 11 means done. A chapter still counts as
             ' pending while its images are missing, but only when AutoDownImg is on.
             Dim sql As String = "Select * From Booklist Where IsDown=99"
@@ -174,6 +177,7 @@ Public Class ClsDownBook
             Return BookListUrl
 
         Catch ex As Exception
+            RaiseEvent ReturnMsg("书籍信息获取出错：" & ex.Message)
             Return "Errr"
         End Try
     End Function
@@ -204,9 +208,9 @@ Public Class ClsDownBook
                 Dim Vollist() As String = Split(TempCode, XmlAct.GetNodeXml("目录规则", "分卷分割"))
                 For i As Integer = 1 To UBound(Vollist)
                     Dim VolName As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Vollist(i), XmlAct.GetNodeXml("目录规则", "卷名开始"), XmlAct.GetNodeXml("目录规则", "卷名结束"), XmlAct.GetNodeXml("目录规则", "包含分卷标签")), "ActConfig/" & ActName & "/分卷名称过滤.xml"))
-                    ' The book title is removed from volume names. Names that come out empty are
-                    ' skipped without advancing VolSort.
-                    If InStr(VolName, BookName) <> 0 Then
+                    ' The book title, when there is one, is removed from volume names. Names that come
+                    ' out empty are skipped without advancing VolSort.
+                    If BookName <> "" And InStr(VolName, BookName) <> 0 Then
                         VolName = VolName.Replace(BookName, "")
                     End If
                     VolName = Trim(SysFunction.Cfun.ReplaceSame(VolName, " "))
@@ -239,6 +243,7 @@ Public Class ClsDownBook
             
             Return Downbook
         Catch ex As Exception
+            RaiseEvent ReturnMsg("书籍目录获取出错：" & ex.Message)
             Return False
         End Try
 
@@ -254,7 +259,7 @@ Public Class ClsDownBook
             If InStr(BodyName, VolName) <> 0 Then
                 BodyName = BodyName.Replace(VolName, "")
             End If
-            If InStr(BodyName, BookName) <> 0 Then
+            If BookName <> "" And InStr(BodyName, BookName) <> 0 Then
                 BodyName = BodyName.Replace(BookName, "")
             End If
             BodyName = Trim(SysFunction.Cfun.ReplaceSame(BodyName, " "))
@@ -264,7 +269,9 @@ Public Class ClsDownBook
             Else
 
                 Dim BodyUrl As String = SysFunction.Cfun.HtmlEncode(SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Booklist(i), XmlAct.GetNodeXml("目录规则", "章节地址开始"), XmlAct.GetNodeXml("目录规则", "章节地址结束"), XmlAct.GetNodeXml("目录规则", "包含章链标签")), "ActConfig/" & ActName & "/章节地址过滤.xml"))
-                If InStr(BodyUrl, "/") <> 0 Then
+                ' A link that could not be extracted gets no prefix, so the check below drops it.
+                If BodyUrl = "Errr" Or BodyUrl = "" Then
+                ElseIf InStr(BodyUrl, "/") <> 0 Then
                     If Not BodyUrl.ToLower.StartsWith("http://") And Not BodyUrl.ToLower.StartsWith("https://") Then BodyUrl = XmlAct.GetNodeXml("正文规则", "正文绝对地址") & BodyUrl
                 Else
                     BodyUrl = Left(BookListUrl, InStrRev(BookListUrl, "/") - 1) & "/" & BodyUrl

@@ -60,12 +60,13 @@ Public Class ClsFile
 
         ' TempENG is an encoding name for GetEncoding; an unknown name throws.
         sr1 = New StreamReader(strFilePath, System.Text.Encoding.GetEncoding(TempENG))
-        Do
+        Do Until sr1.EndOfStream
             sLine = sr1.ReadLine
-            ' Every line gets vbCrLf, the last one too: "a", "b" gives "a\r\nb\r\n".
+            ' Every line gets vbCrLf, the last one too: "a", "b" gives "a\r\nb\r\n". An empty
+            ' file gives "".
             sR = sR + sLine + vbCrLf
             i = i + 1
-        Loop Until sr1.EndOfStream
+        Loop
         sr1.Close()
 
         Return (sR)

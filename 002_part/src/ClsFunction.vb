@@ -63,11 +63,11 @@ Public Class ClsFunction
 
     ''' <summary>
     ''' Loops until RepStr no longer occurs, so occurrences formed by a replacement are removed too.
-    ''' Removing "ab" from "aabb" gives "ab", then "".
+    ''' Removing "ab" from "aabb" gives "ab", then "". An empty RepStr leaves the text as it is.
     ''' </summary>
     Function ReplaceStr(ByVal strMsg As String, ByVal RepStr As String, ByVal Res As String) As String
         Try
-            Do While InStr(strMsg, RepStr) <> 0
+            Do While RepStr <> "" And InStr(strMsg, RepStr) <> 0
                 strMsg = strMsg.Replace(RepStr, Res)
             Loop
             ReplaceStr = strMsg
@@ -120,12 +120,12 @@ Public Class ClsFunction
                 Actxm.Load(ActName)
                 Dim Bookdom = Actxm.SelectSingleNode("Root").ChildNodes
                 Dim SType, Ctype1, Ctype2 As String
-                SType = ""
-                Ctype1 = ""
-                Ctype2 = ""
-                ' SType, Ctype1 and Ctype2 are not reset per rule, so a rule without one of these
-                ' tags reuses the previous rule's value.
+                ' SType, Ctype1 and Ctype2 are reset per rule, so a rule without one of these tags
+                ' does not reuse the previous rule's value.
                 For Each node1 As XmlNode In Bookdom
+                    SType = ""
+                    Ctype1 = ""
+                    Ctype2 = ""
                     Dim book_dom As XmlNodeList = node1.ChildNodes
                     For Each books As XmlNode In book_dom
                         If books.Name = "字符标识1" Then
@@ -188,6 +188,7 @@ Public Class ClsFunction
             str = str.Replace("&quot;", """")
             str = str.Replace("&#39;", "'")
             str = str.Replace("</P><P> ", vbLf + vbLf)
+            str = str.Replace("<BR> ", vbLf)
             str = str.Replace("<BR>", vbLf)
         End If
 

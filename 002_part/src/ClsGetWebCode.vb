@@ -23,17 +23,18 @@ Public Class ClsGetWebCode
                 proc.WaitForInputIdle()
                 ' TimeOut is in milliseconds.
                 proc.WaitForExit(TimeOut)
-                If proc.HasExited = False Then
-                    If proc.Responding = True Then
-                        proc.Kill()
-                    End If
+                If proc.HasExited = False Then '超时未退出（不论是否响应）就结束它，释放程序文件
+                    proc.Kill()
+                    proc.WaitForExit()
                 End If
+                proc.Close()
                 HtmlStr = SysFunction.Cfil.ReadTxt("Temp/HtmlCode/" & Randis & "/Temp", "GB2312") '读取获取的源码
                 SysFunction.Cfil.DelFolder("Temp/HtmlCode/" & Randis) '删除临时文件夹
             Else
                 HtmlStr = GetCodeIsXML(Url, IsGB2312)
             End If
-            If HtmlStr = Url Or HtmlStr = "" Then
+            ' ReadTxt ends the text with a line break, so it is trimmed before the comparison.
+            If HtmlStr.Trim = Url Or HtmlStr.Trim = "" Then
                 GetCode = "Errr"
             Else
                 GetCode = HtmlStr

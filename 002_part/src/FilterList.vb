@@ -38,10 +38,10 @@ Public Class FilterList
 
         Dim TempID, FlInfo, FlInfo1, FlInfo2 As String
 
-        FlInfo = ""
-        FlInfo1 = ""
-        FlInfo2 = ""
         For Each xn In xtor
+            FlInfo = ""
+            FlInfo1 = ""
+            FlInfo2 = ""
             ' The ID column holds each Root child's element name, which delete uses as its key.
             TempID = xn.Name
             Dim xe3 As XmlNode

@@ -160,7 +160,7 @@ Public Class Main
             TextBox1.BeginInvoke(New System.EventHandler(AddressOf SetStatus), New Object() {"书籍下载结束", System.EventArgs.Empty})
 
 
-            If Show_MainPage = "BookShelf" Then LoadBookShelf()
+            If Show_MainPage = "BookShelf" Then Me.BeginInvoke(New MethodInvoker(AddressOf LoadBookShelf)) '书架在界面线程重新载入
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -227,10 +227,11 @@ Public Class Main
 
         Dim Vol As OleDb.OleDbDataReader = DB.Read("Select * From BookVol Order by Sort Asc")
         Dim booklist As String
+        '标题作为文字输出：整页最后还要解码一次，所以编码两次
         booklist = "<div class=BookList>"
         If Vol.HasRows = True Then
             Do While Vol.Read = True
-                booklist = booklist & "<div class=Vol>" & Cfun.HtmlDecode(Vol.Item("Title")) & "</div>"
+                booklist = booklist & "<div class=Vol>" & HttpUtility.HtmlEncode(HttpUtility.HtmlEncode(Cfun.HtmlDecode(Vol.Item("Title")))) & "</div>"
                 Dim List As OleDb.OleDbDataReader = DB.Read("Select * From BookList Where VolID='" & Replace(CStr(Vol.Item("Title")), "'", "''") & "' Order by Sort Asc")
                 If List.HasRows = True Then
                     Do While List.Read = True
@@ -239,7 +240,7 @@ Public Class Main
                         Else
                             booklist = booklist & "<a class=Old "
                         End If
-                        booklist = booklist & "href=""javascript:window.external.ShowBookContent(" & List.Item("ID") & ",'" & Path & "');"">" & Cfun.HtmlDecode(List.Item("Title")) & "</a>"
+                        booklist = booklist & "href=""javascript:window.external.ShowBookContent(" & List.Item("ID") & ",'" & Path & "');"">" & HttpUtility.HtmlEncode(HttpUtility.HtmlEncode(Cfun.HtmlDecode(List.Item("Title")))) & "</a>"
                     Loop
                 Else
                     booklist = booklist & "<div class=Vol>没有章节！</div>"
@@ -279,13 +280,17 @@ Public Class Main
         If BookCont.HasRows = True Then
             BookCont.Read()
             If BookCont.Item("Title") IsNot DBNull.Value Then
-                HtmlCode = Cfun.ReplaceStr(HtmlCode, "[$章节名称$]", Cfun.HtmlDecode(BookCont.Item("Title")))
+                HtmlCode = Cfun.ReplaceStr(HtmlCode, "[$章节名称$]", HttpUtility.HtmlEncode(Cfun.HtmlDecode(BookCont.Item("Title"))))
             End If
             目前正在浏览ToolStripMenuItem.Text = Show_BookName & " - " & Cfun.HtmlDecode(BookCont.Item("Title"))
             If BookCont.Item("Content") IsNot DBNull.Value Then
                 HtmlCode = Cfun.ReplaceStr(HtmlCode, "[$章节内容$]", Cfun.HtmlDecode(BookCont.Item("Content")))
             End If
 
+        Else '本书没有这一章（如第一章再按左键），不换页
+            BookCont.Close()
+            dbc.Close()
+            Exit Sub
         End If
 
         Dim BookUpID As OleDb.OleDbDataReader = dbc.Read("Select * From BookList Where Sort<" & BookCont.Item("Sort") & " Order By Sort Desc")
@@ -294,6 +299,7 @@ Public Class Main
             Show_BookUpID = BookUpID.Item("ID")
             HtmlCode = Cfun.ReplaceStr(HtmlCode, "[$上章ID$]", "ShowBookContent(" & BookUpID.Item("ID") & ",'" & Path & "')")
         Else
+            Show_BookUpID = 0
             HtmlCode = Cfun.ReplaceStr(HtmlCode, "[$上章ID$]", "ShowBookPage('" & Path & "')")
         End If
         BookUpID.Close()
@@ -304,6 +310,7 @@ Public Class Main
             Show_BookDownID = BookDownID.Item("ID")
             HtmlCode = Cfun.ReplaceStr(HtmlCode, "[$下章ID$]", "ShowBookContent(" & BookDownID.Item("ID") & ",'" & Path & "')")
         Else
+            Show_BookDownID = 0
             HtmlCode = Cfun.ReplaceStr(HtmlCode, "[$下章ID$]", "ShowBookPage('" & Path & "')")
         End If
         BookDownID.Close()
@@ -392,7 +399,7 @@ Public Class Main
         If Show_MainPage = "BookShelf" Then Exit Sub
         If BookList.CurrentRow.Cells("状态").Value = "Vol" Then
             BookList.Rows(BookList.CurrentCell.RowIndex).Selected = False
-            BookList.Rows(BookList.CurrentCell.RowIndex + 1).Selected = True
+            If BookList.CurrentCell.RowIndex + 1 < BookList.Rows.Count Then BookList.Rows(BookList.CurrentCell.RowIndex + 1).Selected = True
         Else
             Dim ID, Path As String
             ID = BookList.CurrentRow.Cells("ID").Value

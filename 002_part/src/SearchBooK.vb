@@ -70,7 +70,7 @@ Public Class SearchBooK
         Cfil.CopyFile("Book.mdb", "Book/" & BookPath & "/Book.mdb")
         Dim BookConfig As New Clsxml("Book/" & BookPath & "/Config.xml")
         BookConfig.AddAppNode("书籍信息", "采集规则", DataGridView1.CurrentRow.Cells("规则").Value)
-        BookConfig.AddAppNode("书籍信息", "书籍名称", BookName)
+        BookConfig.AddAppNode("书籍信息", "书籍名称", Cfun.HtmlEncode(BookName))
         BookConfig.AddAppNode("书籍信息", "书籍地址", DataGridView1.CurrentRow.Cells("地址").Value)
         Main.UpBookOne(BookPath)
     End Sub

@@ -50,6 +50,8 @@ Public Class ClsSearch
             End SyncLock
 
             SearchBookOne(TempBookAct, TempBookKey)
+            ' Each entry taken counts down once, however SearchBookOne ended.
+            Threading.Interlocked.Decrement(SysFunction.Search_Thri)
             ' Recursion takes the next queued entry and ends when the file is missing or Search
             ' has no children.
             start()
@@ -94,16 +96,14 @@ Public Class ClsSearch
 
             BookUrl = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Trim(Bookarr(mi)), Clsxml.GetNodeXml("搜索规则", "书页开始"), Clsxml.GetNodeXml("搜索规则", "书页结束"), "False"), "ActConfig/" & ActName & "/书籍地址过滤.xml")
 
+            If BookUrl = "Errr" Or BookUrl = "" Then GoTo NextOne
+
             ' Relative book links get the site's absolute page prefix.
             If BookUrl.ToLower.StartsWith("http://") = False And BookUrl.ToLower.StartsWith("https://") = False Then BookUrl = Clsxml.GetNodeXml("书页规则", "书页绝对地址") & BookUrl
-
-            If BookUrl = "Errr" Or BookUrl = "" Then GoTo NextOne
 
             Call SetStatus(BookName, ActName, BookUrl)
 NextOne:
         Next
-
-        SysFunction.Search_Thri -= 1
 
     End Sub
 
