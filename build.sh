@@ -3,7 +3,7 @@
 # under Mono with the browser stand-in (a display is needed: run it under xvfb-run).
 set -e
 cd "$(dirname "$0")"
-for project in 001_GetWebCode/src/GetWebCode.vbproj stubs/mono-webkit/mono-webkit.vbproj 002_part/src/part.vbproj; do
+for project in GetWebCode/GetWebCode.vbproj stubs/mono-webkit/mono-webkit.vbproj 懒人读书/懒人读书.vbproj; do
     dotnet build -nologo -v q "$project"
 done
 if [ -f tests/tests.vbproj ]; then
