@@ -305,26 +305,22 @@ Public Class ActConfig
         FilterList.ShowDialog()
     End Sub
 
-    ''' <summary>
-    ''' The Handles clause, not the method name, picks the control. This one serves 分卷名称过滤, and
-    ''' Button11 itself is handled by Button11_Click_1.
-    ''' </summary>
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 分卷名称过滤.Click
+    Private Sub 分卷名称过滤_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 分卷名称过滤.Click
         ETemp = "分卷名称过滤"
         FilterList.ShowDialog()
     End Sub
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 章节名称过滤.Click
+    Private Sub 章节名称过滤_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 章节名称过滤.Click
         ETemp = "章节名称过滤"
         FilterList.ShowDialog()
     End Sub
 
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 章节链接过滤.Click
+    Private Sub 章节链接过滤_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 章节链接过滤.Click
         ETemp = "章节地址过滤"
         FilterList.ShowDialog()
     End Sub
 
-    Private Sub Button11_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         ETemp = "章节内容过滤"
         FilterList.ShowDialog()
     End Sub
@@ -353,7 +349,7 @@ Public Class ActConfig
     ''' Inserts the {$Key$} placeholder at the caret in the search address, replacing any selected
     ''' text.
     ''' </summary>
-    Private Sub Button13_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         搜书地址.SelectedText = "{$Key$}"
     End Sub
 End Class

@@ -168,7 +168,7 @@ Public Class Main
 
     Private DownThr(0) As Thread
     Private WithEvents MyDown As New ClsDownBook
-    Private Sub MyDown_MyEvent(ByVal nReturn As String) Handles MyDown.ReturnMsg
+    Private Sub MyDown_ReturnMsg(ByVal nReturn As String) Handles MyDown.ReturnMsg
         TextBox1.BeginInvoke(New System.EventHandler(AddressOf SetStatus), New Object() {nReturn, System.EventArgs.Empty})
     End Sub
 
