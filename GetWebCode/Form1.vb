@@ -66,7 +66,7 @@ Public Class Form1
         Do While IsLoadOK = False
             My.Application.DoEvents()
         Loop
-        Return (WebBrowser1.Document.Body.InnerHtml)
+        Return WebBrowser1.Document.Body.InnerHtml
     End Function
 
     Private IsLoadOK As Boolean

@@ -13,7 +13,7 @@ Public Class ClsDownBook
     ''' the "down" node has no children left.
     ''' </summary>
     Public Sub Start(ByVal IsStop As String)
-        If SysFunction.Down_IsOff = IsStop.ToString Then
+        If SysFunction.Down_IsOff = IsStop Then
 
         
         Try

@@ -69,7 +69,7 @@ Public Class ClsFile
         Loop
         sr1.Close()
 
-        Return (sR)
+        Return sR
     End Function
 
     '保存TXT文本，文本存在会删除
@@ -86,7 +86,7 @@ Public Class ClsFile
             ' WriteLine adds the line ending back, so text ending in vbCrLf gains one empty line.
             Astr = Split(strText, vbCrLf)
             For i = 0 To UBound(Astr)
-                sw.WriteLine((Astr(i)))
+                sw.WriteLine(Astr(i))
             Next i
             sw.Close()
 

@@ -12,7 +12,7 @@ Public Class ClsFunction
         Randomize()
         ' Rnd returns a value in [0,1), so Int(90000 * Rnd) is 0 to 89999, and adding 10000 gives
         ' 10000 to 99999.
-        num = (Int((90000 * Rnd())) + 10000)
+        num = Int(90000 * Rnd()) + 10000
         Str = Now.Year & Now.Month & Now.Day & Now.Hour & Now.Minute & Now.Second & num
         FormatName = Str
     End Function

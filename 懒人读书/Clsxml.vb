@@ -61,7 +61,7 @@ Public Class Clsxml
             Dim xn As Xml.XmlNode = mXmlDoc.SelectSingleNode("Root")
             Dim xn1 As Xml.XmlNode = xn.SelectSingleNode(ChildNode)
             Dim xn2 As Xml.XmlNode = xn1.SelectSingleNode(App)
-            GetNodeXml = xn2.InnerText.ToString
+            GetNodeXml = xn2.InnerText
         Catch ex As Exception
             GetNodeXml = "Errr"
         End Try

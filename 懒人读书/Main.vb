@@ -138,12 +138,12 @@ Public Class Main
             Dim i As Integer
             i = 0
             Do
-                If Down_IsOff <> IsStop.ToString Then Exit Do
+                If Down_IsOff <> IsStop Then Exit Do
                 Dim MySite As ClsDownBook = MyDown
 
                 DownThr(i) = New Thread(AddressOf MySite.Start)
                 DownThr(i).IsBackground = True
-                DownThr(i).Start(IsStop.ToString)
+                DownThr(i).Start(IsStop)
                 i += 1
             Loop Until i > 0
 
