@@ -39,13 +39,11 @@ Public Class Form1
     Public Function ReadTxt(ByVal strFilePath As String, TempENG As String) As String '读txt
         Dim file As System.IO.StreamReader
         Dim StrTemp As String = ""
-        Dim line As Integer
         file = New System.IO.StreamReader(strFilePath, System.Text.Encoding.GetEncoding(TempENG))
         ' Appends vbCrLf to every line; an empty file gives "".
         Do Until file.EndOfStream
             Dim lineContents As String = file.ReadLine
             StrTemp += lineContents & vbCrLf
-            line += 1
         Loop
         file.Close()
 

@@ -182,7 +182,6 @@ Public Class ClsDownBook
         End Try
     End Function
     Private Function DownBookVol(ByVal BookName As String, ByVal BookListUrl As String, ByVal ActName As String, ByVal XmlAct As Clsxml) As Boolean
-        Dim Downbook As Boolean = True
         Dim TempCode As String
         Try
             ' An address equal to the bare prefix means the list link extracted as empty before
@@ -241,7 +240,7 @@ Public Class ClsDownBook
                 DownBookList(TempCode, "正文", BookListUrl, BookName, ActName, XmlAct)
             End If
             
-            Return Downbook
+            Return True
         Catch ex As Exception
             RaiseEvent ReturnMsg("书籍目录获取出错：" & ex.Message)
             Return False

@@ -54,7 +54,6 @@ Public Class ClsFile
 
     '读TXT文档
     Public Function ReadTxt(ByVal strFilePath As String, ByVal TempENG As String) As String
-        Dim i As Int32
         Dim sLine As String = "", sR As String = ""
         Dim sr1 As System.IO.StreamReader
 
@@ -65,7 +64,6 @@ Public Class ClsFile
             ' Every line gets vbCrLf, the last one too: "a", "b" gives "a\r\nb\r\n". An empty
             ' file gives "".
             sR = sR + sLine + vbCrLf
-            i = i + 1
         Loop
         sr1.Close()
 

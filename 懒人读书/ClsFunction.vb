@@ -8,13 +8,12 @@ Public Class ClsFunction
     ''' not zero-padded, so March gives "3" and the name length varies.
     ''' </summary>
     Function FormatName() As String
-        Dim num, Str As Object
+        Dim num As Object
         Randomize()
         ' Rnd returns a value in [0,1), so Int(90000 * Rnd) is 0 to 89999, and adding 10000 gives
         ' 10000 to 99999.
         num = Int(90000 * Rnd()) + 10000
-        Str = Now.Year & Now.Month & Now.Day & Now.Hour & Now.Minute & Now.Second & num
-        FormatName = Str
+        FormatName = Now.Year & Now.Month & Now.Day & Now.Hour & Now.Minute & Now.Second & num
     End Function
 
     ''' <summary>
@@ -39,14 +38,10 @@ Public Class ClsFunction
         Try
             Dim MyRegex As Regex
             Dim mtchCollection As Match
-            Dim TempStr4, TempStr3 As String
             ' (?is) makes the match case-insensitive and lets dot match newlines. The lazy .*?
             ' stops at the first end marker, and the lookarounds keep the markers out of the match
             ' value.
             MyRegex = New Regex("(?is)(?<=" & TempStr1 & ").*?(?=" & TempStr2 & ")")
-            TempStr4 = MyRegex.Match(MsgStr).Value
-            TempStr3 = TempStr1 & TempStr4 & TempStr2
-            Dim Reparts As String = ""
             mtchCollection = MyRegex.Match(MsgStr)
             While (mtchCollection.Success)
                 ' Replace also removes every other identical copy of the same span in one pass.

@@ -15,7 +15,6 @@ Public Class ClsGetWebCode
                 SysFunction.Cfil.AddFolder("Temp/HtmlCode/" & Randis) '添加临时文件夹
                 SysFunction.Cfil.CopyFile("GetWebCode.exe", "Temp/HtmlCode/" & Randis & "/" & Randis & ".exe") '添加中介exe程序
                 SysFunction.Cfil.SaveTxt("Temp/HtmlCode/" & Randis & "/Temp", Url, "GB2312") '存储采集链接
-                Dim path As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.System) '不明
                 Dim procStartinfo As New System.Diagnostics.ProcessStartInfo
                 procStartinfo.FileName = "Temp/HtmlCode/" & Randis & "/" & Randis & ".exe"
                 Dim proc As Diagnostics.Process

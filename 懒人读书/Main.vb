@@ -139,9 +139,7 @@ Public Class Main
             i = 0
             Do
                 If Down_IsOff <> IsStop Then Exit Do
-                Dim MySite As ClsDownBook = MyDown
-
-                DownThr(i) = New Thread(AddressOf MySite.Start)
+                DownThr(i) = New Thread(AddressOf MyDown.Start)
                 DownThr(i).IsBackground = True
                 DownThr(i).Start(IsStop)
                 i += 1
