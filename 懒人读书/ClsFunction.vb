@@ -37,16 +37,16 @@ Public Class ClsFunction
     Function MsgStrGetRece(ByVal MsgStr As String, ByVal TempStr1 As String, ByVal TempStr2 As String, ByVal TempStr As String) As String
         Try
             Dim MyRegex As Regex
-            Dim mtchCollection As Match
+            Dim MyMatch As Match
             ' (?is) makes the match case-insensitive and lets dot match newlines. The lazy .*?
             ' stops at the first end marker, and the lookarounds keep the markers out of the match
             ' value.
             MyRegex = New Regex("(?is)(?<=" & TempStr1 & ").*?(?=" & TempStr2 & ")")
-            mtchCollection = MyRegex.Match(MsgStr)
-            While (mtchCollection.Success)
+            MyMatch = MyRegex.Match(MsgStr)
+            While (MyMatch.Success)
                 ' Replace also removes every other identical copy of the same span in one pass.
-                MsgStr = MsgStr.Replace(TempStr1 & mtchCollection.Value & TempStr2, TempStr)
-                mtchCollection = mtchCollection.NextMatch()
+                MsgStr = MsgStr.Replace(TempStr1 & MyMatch.Value & TempStr2, TempStr)
+                MyMatch = MyMatch.NextMatch()
             End While
             MsgStrGetRece = MsgStr
         Catch ex As Exception

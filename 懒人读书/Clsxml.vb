@@ -73,8 +73,8 @@ Public Class Clsxml
     Public Function DelNodeXml(ByVal ChildNode As String) As Boolean
         Try
             Dim xn As Xml.XmlNode = mXmlDoc.SelectSingleNode("Root")
-            Dim parent As Xml.XmlNode = xn.SelectSingleNode(ChildNode)
-            xn.RemoveChild(parent)
+            Dim child As Xml.XmlNode = xn.SelectSingleNode(ChildNode)
+            xn.RemoveChild(child)
             mXmlDoc.Save(XmlFile)
             DelNodeXml = True
         Catch ex As Exception
@@ -86,8 +86,8 @@ Public Class Clsxml
         Try
             Dim xn As Xml.XmlNode = mXmlDoc.SelectSingleNode("Root")
             Dim parent As Xml.XmlNode = xn.SelectSingleNode(ChildNode)
-            Dim parent1 As Xml.XmlNode = parent.SelectSingleNode(App)
-            parent.RemoveChild(parent1)
+            Dim child As Xml.XmlNode = parent.SelectSingleNode(App)
+            parent.RemoveChild(child)
             mXmlDoc.Save(XmlFile)
             DelAppXml = True
         Catch ex As Exception

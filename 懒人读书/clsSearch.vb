@@ -63,26 +63,26 @@ Public Class ClsSearch
 
     Private Sub SearchBookOne(ByVal ActName As String, ByVal SearchKey As String)
 
-        Dim Clsxml As Clsxml = New Clsxml("ActConfig/" & ActName & "/采集规则.xml")
+        Dim XmlAct As Clsxml = New Clsxml("ActConfig/" & ActName & "/采集规则.xml")
 
         Dim SearchUrl, RStr As String
 
         ' The trimmed key is URL-encoded in the site's own encoding before filling {$Key$}.
-        SearchUrl = Clsxml.GetNodeXml("搜索规则", "搜书地址").Replace("{$Key$}", System.Web.HttpUtility.UrlEncode(Trim(SearchKey), System.Text.Encoding.GetEncoding(Clsxml.GetNodeXml("搜索规则", "编码"))))
+        SearchUrl = XmlAct.GetNodeXml("搜索规则", "搜书地址").Replace("{$Key$}", System.Web.HttpUtility.UrlEncode(Trim(SearchKey), System.Text.Encoding.GetEncoding(XmlAct.GetNodeXml("搜索规则", "编码"))))
 
-        RStr = SysFunction.CCod.GetCode(SearchUrl, Clsxml.GetNodeXml("搜索规则", "编码"), CInt(Clsxml.GetNodeXml("搜索规则", "超时时间")), Clsxml.GetNodeXml("搜索规则", "搜索预加载"))
+        RStr = SysFunction.CCod.GetCode(SearchUrl, XmlAct.GetNodeXml("搜索规则", "编码"), CInt(XmlAct.GetNodeXml("搜索规则", "超时时间")), XmlAct.GetNodeXml("搜索规则", "搜索预加载"))
 
         ' "Errr" marks a failed fetch or extraction; the site is then dropped with nothing
         ' reported.
         If RStr = "Errr" Then Exit Sub
 
-        RStr = SysFunction.Cfun.Extract(RStr, Clsxml.GetNodeXml("搜索规则", "搜索列表开始"), Clsxml.GetNodeXml("搜索规则", "搜索列表结束"), "False")
+        RStr = SysFunction.Cfun.Extract(RStr, XmlAct.GetNodeXml("搜索规则", "搜索列表开始"), XmlAct.GetNodeXml("搜索规则", "搜索列表结束"), "False")
 
         If RStr = "Errr" Then Exit Sub
 
         Dim Bookarr() As String
 
-        Bookarr = Split(RStr, Clsxml.GetNodeXml("搜索规则", "书籍分割"))
+        Bookarr = Split(RStr, XmlAct.GetNodeXml("搜索规则", "书籍分割"))
 
         Dim mi As Integer, BookName, BookUrl As String
 
@@ -90,16 +90,16 @@ Public Class ClsSearch
 
             If SysFunction.Search_IsOff = False Then Exit Sub
 
-            BookName = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Bookarr(mi), Clsxml.GetNodeXml("搜索规则", "书名开始"), Clsxml.GetNodeXml("搜索规则", "书名结束"), "False"), "ActConfig/" & ActName & "/书籍名称过滤.xml")
+            BookName = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Bookarr(mi), XmlAct.GetNodeXml("搜索规则", "书名开始"), XmlAct.GetNodeXml("搜索规则", "书名结束"), "False"), "ActConfig/" & ActName & "/书籍名称过滤.xml")
 
             If BookName = "Errr" Or BookName = "" Then GoTo NextOne
 
-            BookUrl = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Trim(Bookarr(mi)), Clsxml.GetNodeXml("搜索规则", "书页开始"), Clsxml.GetNodeXml("搜索规则", "书页结束"), "False"), "ActConfig/" & ActName & "/书籍地址过滤.xml")
+            BookUrl = SysFunction.Cfun.BadWordReplace(SysFunction.Cfun.Extract(Trim(Bookarr(mi)), XmlAct.GetNodeXml("搜索规则", "书页开始"), XmlAct.GetNodeXml("搜索规则", "书页结束"), "False"), "ActConfig/" & ActName & "/书籍地址过滤.xml")
 
             If BookUrl = "Errr" Or BookUrl = "" Then GoTo NextOne
 
             ' Relative book links get the site's absolute page prefix.
-            If BookUrl.ToLower.StartsWith("http://") = False And BookUrl.ToLower.StartsWith("https://") = False Then BookUrl = Clsxml.GetNodeXml("书页规则", "书页绝对地址") & BookUrl
+            If BookUrl.ToLower.StartsWith("http://") = False And BookUrl.ToLower.StartsWith("https://") = False Then BookUrl = XmlAct.GetNodeXml("书页规则", "书页绝对地址") & BookUrl
 
             Call SetStatus(BookName, ActName, BookUrl)
 NextOne:
