@@ -85,15 +85,13 @@ Public Class ActList
         ' last "/" at 3, Right(…, 3) gives "abc".
         Dim TFileName As String = Microsoft.VisualBasic.Right(Tpath, Microsoft.VisualBasic.Len(Tpath) - Microsoft.VisualBasic.InStrRev(Tpath, "/"))
         If InputDir = Windows.Forms.DialogResult.OK AndAlso MessageBox.Show("如果系统中已有相同名称的规则，旧规则将会被覆盖，是否继续导入规则：" & TFileName & " ！", "警告", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
-            If InputDir = Windows.Forms.DialogResult.OK Then
-                ' Overwrite is True, so same-named files in the existing rule folder are replaced.
-                My.Computer.FileSystem.CopyDirectory(Tpath, "ActConfig/" & TFileName, True)
-                ' The ActList row is inserted only when Isrepeated returns False, so re-importing
-                ' an existing name only overwrites its files.
-                If SysFunction.MyDs.Isrepeated("Select * From ActList Where Name='" & Replace(Trim(TFileName), "'", "''") & "'") = False Then
-                    ' Imported rules always get priority 2.
-                    SysFunction.MyDs.Written("Insert Into ActList(Name,Yx) Values('" & Replace(Trim(TFileName), "'", "''") & "',2)")
-                End If
+            ' Overwrite is True, so same-named files in the existing rule folder are replaced.
+            My.Computer.FileSystem.CopyDirectory(Tpath, "ActConfig/" & TFileName, True)
+            ' The ActList row is inserted only when Isrepeated returns False, so re-importing
+            ' an existing name only overwrites its files.
+            If SysFunction.MyDs.Isrepeated("Select * From ActList Where Name='" & Replace(Trim(TFileName), "'", "''") & "'") = False Then
+                ' Imported rules always get priority 2.
+                SysFunction.MyDs.Written("Insert Into ActList(Name,Yx) Values('" & Replace(Trim(TFileName), "'", "''") & "',2)")
             End If
             MsgBox("规则导入完毕")
         End If
