@@ -2,7 +2,7 @@ Imports System.IO
 Imports 懒人读书
 
 ''' <summary>
-''' The rules every job cuts pages with: ClsFunction, Clsxml and ClsFile.
+''' The rules that searching and downloading cut pages with: ClsFunction, Clsxml and ClsFile.
 ''' </summary>
 Public Class FunctionTests
     Private Cfun As New ClsFunction
